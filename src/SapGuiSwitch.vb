@@ -383,6 +383,33 @@ Partial Friend Module SapGuiSwitch
         End Select
     End Function
 
+    ''' <summary>
+    ''' Runs the one late-bound call that Dispatch hands on for a code with no Case of its own.
+    ''' Element 2 is the object reference, element 3 the member's name and elements 4 onward its
+    ''' arguments, each through ValueOf. The call reads a property or calls a method. A Boolean,
+    ''' Integer, Short or String result comes back through its typed helper, any other result
+    ''' through DispatchVariant, and no result as "0". Errors are left to Dispatch's Catch.
+    ''' </summary>
+    Public Function InvokeMethod(ByVal inputValues() As String) As String
+        Dim args(inputValues.Length - 5) As Object
+        For i As Integer = 4 To inputValues.Length - 1
+            args(i - 4) = ValueOf(inputValues(i))
+        Next
+        Dim result As Object = CallByName(GetObject(inputValues(2)), inputValues(3), CallType.Get, args)
+        If result Is Nothing Then
+            Return "0"
+        ElseIf TypeOf result Is Boolean Then
+            Return BoolVariant(result)
+        ElseIf TypeOf result Is Integer Then
+            Return IntVariant(result)
+        ElseIf TypeOf result Is Short Then
+            Return ShortVariant(result)
+        ElseIf TypeOf result Is String Then
+            Return StringVariant(result)
+        End If
+        Return DispatchVariant(result)
+    End Function
+
 #Region " Switch Methods - Auto-Generated "
 
 #Region " GuiApplication "
