@@ -191,4 +191,13 @@ Public Class EngineTests
         Next
         Assert.Equal("0", Run(CType(999, GuiTagsEnum), "1"))
     End Sub
+    <Fact>
+    Public Sub HideShowAndRaiseTheWindow()
+        Dim ses As String = NewSession()
+        For Each code As String In {"10", "11", "12"}
+            Assert.Equal("0", Dispatch({"0", code, ses}))
+            Assert.StartsWith("EXCEPTION", Dispatch({"0", code, "99999"}))
+        Next
+        Assert.Equal(3, Calls(ses).Where(Function(c) c = "ActiveWindow()").Count())
+    End Sub
 End Class
