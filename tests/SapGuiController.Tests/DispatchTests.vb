@@ -11,6 +11,7 @@ Public Class DispatchTests
         Assert.Equal("8VABC", Dispatch({"0", "50", text, "ToUpper"}))
         Assert.Equal("8Vbc", Dispatch({"0", "50", text, "Substring", "1"}))
         Assert.Equal("11Vtrue", Dispatch({"0", "50", text, "Contains", "b"}))
+        Assert.Equal("2V32767", Dispatch({"0", "50", PutObject(CShort(7)), "MaxValue"}))
         Assert.Equal("0", Dispatch({"0", "50", PutObject(New Object() {Nothing}), "GetValue", "0"}))
         Dim reply As String = Dispatch({"0", "50", text, "GetType"})
         Assert.StartsWith("9V", reply)
