@@ -52,42 +52,42 @@ Partial Module SapGuiSwitch
                 Return SapGuiController.GetObject(inputValues(2)).Name
 
             Case 16
-                SapGuiController.GetObject(inputValues(2)).Name(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
 
             Case 17
                 Return SapGuiController.GetObject(inputValues(2)).Type
 
             Case 18
-                SapGuiController.GetObject(inputValues(2)).Type(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
 
             Case 19
                 Return SapGuiController.GetObject(inputValues(2)).SubType
 
             Case 20
-                SapGuiController.GetObject(inputValues(2)).SubType(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).SubType = inputValues(3)
                 Return "0"
 
             Case 21
                 Return SapGuiController.GetObject(inputValues(2)).Id
 
             Case 22
-                SapGuiController.GetObject(inputValues(2)).Id(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
 
             Case 23
                 Return SapGuiController.GetObject(inputValues(2)).Text
 
             Case 24
-                SapGuiController.GetObject(inputValues(2)).Text(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
 
             Case 25
                 Return SapGuiController.GetObject(inputValues(2)).Tooltip
 
             Case 26
-                SapGuiController.GetObject(inputValues(2)).Tooltip(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
 
             Case 27
@@ -96,28 +96,28 @@ Partial Module SapGuiSwitch
             Case 28
                 ' CBool accepts "True" or "False" or a number; "0" gives False and any other
                 ' number gives True.
-                SapGuiController.GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                SapGuiController.GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
 
             Case 29
                 Return SapGuiController.GetObject(inputValues(2)).FocusDate
 
             Case 30
-                SapGuiController.GetObject(inputValues(2)).FocusDate(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).FocusDate = inputValues(3)
                 Return "0"
 
             Case 31
                 Return SapGuiController.GetObject(inputValues(2)).FirstVisibleDate
 
             Case 32
-                SapGuiController.GetObject(inputValues(2)).FirstVisibleDate(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).FirstVisibleDate = inputValues(3)
                 Return "0"
 
             Case 33
                 Return SapGuiController.GetObject(inputValues(2)).SelectionInterval
 
             Case 34
-                SapGuiController.GetObject(inputValues(2)).SelectionInterval(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).SelectionInterval = inputValues(3)
                 Return "0"
 
             Case 35
@@ -125,28 +125,28 @@ Partial Module SapGuiSwitch
 
             Case 36
                 ' The value is converted to an integer before it is set.
-                SapGuiController.GetObject(inputValues(2)).horizontal(CInt(inputValues(3)))
+                SapGuiController.GetObject(inputValues(2)).horizontal = CInt(inputValues(3))
                 Return "0"
 
             Case 37
                 Return SapGuiController.GetObject(inputValues(2)).startSelection
 
             Case 38
-                SapGuiController.GetObject(inputValues(2)).startSelection(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).startSelection = inputValues(3)
                 Return "0"
 
             Case 39
                 Return SapGuiController.GetObject(inputValues(2)).endSelection
 
             Case 40
-                SapGuiController.GetObject(inputValues(2)).endSelection(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).endSelection = inputValues(3)
                 Return "0"
 
             Case 41
                 Return SapGuiController.GetObject(inputValues(2)).Today
 
             Case 42
-                SapGuiController.GetObject(inputValues(2)).Today(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Today = inputValues(3)
                 Return "0"
 
             ' An unknown command also returns "0", so the caller cannot tell it apart from an

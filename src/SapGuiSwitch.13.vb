@@ -20,29 +20,29 @@ Partial Module SapGuiSwitch
             Case 4  'Name(get)
                 Return GetObject(inputValues(2)).Name
             Case 5  'Name(set)
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 6  'Type(get)
                 Return GetObject(inputValues(2)).Type
             Case 7  'Type(set)
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 8  'TypeAsNumber(get)
                 ' Non-string results come back as their text form, such as digits for numbers and
                 ' True or False for Booleans.
                 Return GetObject(inputValues(2)).TypeAsNumber
             Case 9  'TypeAsNumber(set)
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
             Case 10  'ContainerType(get)
                 Return GetObject(inputValues(2)).ContainerType
             Case 11  'ContainerType(set)
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
             Case 12  'Id(get)
                 Return GetObject(inputValues(2)).Id
             Case 13  'Id(set)
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 14  'Parent(prop as o)
                 ' Object results are returned as a handle from PutObject rather than as a value.
@@ -54,17 +54,17 @@ Partial Module SapGuiSwitch
             Case 17  'DisabledByServer(get)
                 Return GetObject(inputValues(2)).DisabledByServer
             Case 18  'DisabledByServer(set)
-                GetObject(inputValues(2)).DisabledByServer(CBool(inputValues(3)))
+                GetObject(inputValues(2)).DisabledByServer = CBool(inputValues(3))
                 Return "0"
             Case 19  'Description(get)
                 Return GetObject(inputValues(2)).Description
             Case 20  'Description(set)
-                GetObject(inputValues(2)).Description(inputValues(3))
+                GetObject(inputValues(2)).Description = inputValues(3)
                 Return "0"
             Case 21  'ConnectionString(get)
                 Return GetObject(inputValues(2)).ConnectionString
             Case 22  'ConnectionString(set)
-                GetObject(inputValues(2)).ConnectionString(inputValues(3))
+                GetObject(inputValues(2)).ConnectionString = inputValues(3)
                 Return "0"
             ' An unknown code returns "0", the same reply a setter gives, so the caller cannot
             ' tell them apart.
@@ -85,27 +85,27 @@ Partial Module SapGuiSwitch
             Case 3  'Name(get)
                 Return GetObject(inputValues(2)).Name
             Case 4  'Name(set)
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 5  'Type(get)
                 Return GetObject(inputValues(2)).Type
             Case 6  'Type(set)
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 7  'TypeAsNumber(get)
                 Return GetObject(inputValues(2)).TypeAsNumber
             Case 8  'TypeAsNumber(set)
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
             Case 9  'ContainerType(get)
                 Return GetObject(inputValues(2)).ContainerType
             Case 10  'ContainerType(set)
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
             Case 11  'Id(get)
                 Return GetObject(inputValues(2)).Id
             Case 12  'Id(set)
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 13  'Parent(prop as o)
                 Return PutObject(GetObject(inputValues(2)).Parent)

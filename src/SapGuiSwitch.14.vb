@@ -45,35 +45,35 @@ Partial Module SapGuiSwitch
                 Return getObject(inputValues(2)).Name
             Case 12
                 '12##object##Name##scope
-                getObject(inputValues(2)).Name(inputValues(3))
+                getObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 13
                 '13##object##Type
                 Return getObject(inputValues(2)).Type
             Case 14
                 '14##object##Type##scope
-                getObject(inputValues(2)).Type(inputValues(3))
+                getObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 15
                 '15##object##TypeAsNumber
                 Return getObject(inputValues(2)).TypeAsNumber
             Case 16
                 '16##object##TypeAsNumber##scope
-                getObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                getObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
             Case 17
                 '17##object##ContainerType
                 Return getObject(inputValues(2)).ContainerType
             Case 18
                 '18##object##ContainerType##scope
-                getObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                getObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
             Case 19
                 '19##object##Id
                 Return getObject(inputValues(2)).Id
             Case 20
                 '20##object##Id##scope
-                getObject(inputValues(2)).Id(inputValues(3))
+                getObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 21
                 '21##object##Parent##scope
@@ -83,70 +83,70 @@ Partial Module SapGuiSwitch
                 Return getObject(inputValues(2)).Text
             Case 23
                 '23##object##Text##scope
-                getObject(inputValues(2)).Text(inputValues(3))
+                getObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 24
                 '24##object##Width
                 Return getObject(inputValues(2)).Width
             Case 25
                 '25##object##Width##scope
-                getObject(inputValues(2)).Width(CInt(inputValues(3)))
+                getObject(inputValues(2)).Width = CInt(inputValues(3))
                 Return "0"
             Case 26
                 '26##object##Height
                 Return getObject(inputValues(2)).Height
             Case 27
                 '27##object##Height##scope
-                getObject(inputValues(2)).Height(CInt(inputValues(3)))
+                getObject(inputValues(2)).Height = CInt(inputValues(3))
                 Return "0"
             Case 28
                 '28##object##ScreenLeft
                 Return getObject(inputValues(2)).ScreenLeft
             Case 29
                 '29##object##ScreenLeft##scope
-                getObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                getObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 Return "0"
             Case 30
                 '30##object##ScreenTop
                 Return getObject(inputValues(2)).ScreenTop
             Case 31
                 '31##object##ScreenTop##scope
-                getObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                getObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 Return "0"
             Case 32
                 '32##object##Tooltip
                 Return getObject(inputValues(2)).Tooltip
             Case 33
                 '33##object##Tooltip##scope
-                getObject(inputValues(2)).Tooltip(inputValues(3))
+                getObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
             Case 34
                 '34##object##Changeable
                 Return getObject(inputValues(2)).Changeable
             Case 35
                 '35##object##Changeable##scope
-                getObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                getObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
             Case 36
                 '36##object##Modified
                 Return getObject(inputValues(2)).Modified
             Case 37
                 '37##object##Modified##scope
-                getObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                getObject(inputValues(2)).Modified = CBool(inputValues(3))
                 Return "0"
             Case 38
                 '38##object##IconName
                 Return getObject(inputValues(2)).IconName
             Case 39
                 '39##object##IconName##scope
-                getObject(inputValues(2)).IconName(inputValues(3))
+                getObject(inputValues(2)).IconName = inputValues(3)
                 Return "0"
             Case 40
                 '40##object##AccTooltip
                 Return getObject(inputValues(2)).AccTooltip
             Case 41
                 '41##object##AccTooltip##scope
-                getObject(inputValues(2)).AccTooltip(inputValues(3))
+                getObject(inputValues(2)).AccTooltip = inputValues(3)
                 Return "0"
             Case 42
                 '42##object##AccLabelCollection
@@ -156,14 +156,14 @@ Partial Module SapGuiSwitch
                 Return getObject(inputValues(2)).AccText
             Case 44
                 '44##object##AccText##scope
-                getObject(inputValues(2)).AccText(inputValues(3))
+                getObject(inputValues(2)).AccText = inputValues(3)
                 Return "0"
             Case 45
                 '45##object##AccTextOnRequest
                 Return getObject(inputValues(2)).AccTextOnRequest
             Case 46
                 '46##object##AccTextOnRequest##scope
-                getObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                getObject(inputValues(2)).AccTextOnRequest = inputValues(3)
                 Return "0"
             Case 47
                 '47##object##ParentFrame

@@ -48,7 +48,7 @@ Partial Module SapGuiSwitch
 
             Case 6  '-> BSTR Name  Setting value of Name property
 
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
 
                 Return "0"
 
@@ -60,7 +60,7 @@ Partial Module SapGuiSwitch
 
             Case 8  '-> BSTR Type  Setting value of Type property
 
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
 
                 Return "0"
 
@@ -72,7 +72,7 @@ Partial Module SapGuiSwitch
 
             Case 10  '-> long TypeAsNumber  Setting value of TypeAsNumber property
 
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
 
                 Return "0"
 
@@ -84,7 +84,7 @@ Partial Module SapGuiSwitch
 
             Case 12  '-> BSTR ContainerType  Setting value of ContainerType property
 
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
 
                 Return "0"
 
@@ -96,7 +96,7 @@ Partial Module SapGuiSwitch
 
             Case 14  '-> BSTR Id  Setting value of Id property
 
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
 
                 Return "0"
 
@@ -115,7 +115,7 @@ Partial Module SapGuiSwitch
 
             Case 17  '-> BSTR Text  Setting value of Text property
 
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
 
                 Return "0"
 
@@ -129,7 +129,7 @@ Partial Module SapGuiSwitch
 
                 ' CInt limits the value to the Int32 range, and larger numbers throw
                 ' OverflowException.
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
 
                 Return "0"
 
@@ -141,7 +141,7 @@ Partial Module SapGuiSwitch
 
             Case 21  '-> long Height  Setting value of Height property
 
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
 
                 Return "0"
 
@@ -153,7 +153,7 @@ Partial Module SapGuiSwitch
 
             Case 23  '-> long ScreenLeft  Setting value of ScreenLeft property
 
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
 
                 Return "0"
 
@@ -165,7 +165,7 @@ Partial Module SapGuiSwitch
 
             Case 25  '-> long ScreenTop  Setting value of ScreenTop property
 
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
 
                 Return "0"
 
@@ -177,7 +177,7 @@ Partial Module SapGuiSwitch
 
             Case 27  '-> BSTR Tooltip  Setting value of Tooltip property
 
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
 
                 Return "0"
 
@@ -190,7 +190,7 @@ Partial Module SapGuiSwitch
 
             Case 29  '-> BSTR Changeable  Setting value of Changeable property
 
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
 
                 Return "0"
 
@@ -202,7 +202,7 @@ Partial Module SapGuiSwitch
 
             Case 31  '-> BSTR Modified  Setting value of Modified property
 
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
 
                 Return "0"
 
@@ -214,7 +214,7 @@ Partial Module SapGuiSwitch
 
             Case 33  '-> BSTR IconName  Setting value of IconName property
 
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
 
                 Return "0"
 
@@ -226,7 +226,7 @@ Partial Module SapGuiSwitch
 
             Case 35  '-> BSTR AccTooltip  Setting value of AccTooltip property
 
-                GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                GetObject(inputValues(2)).AccTooltip = inputValues(3)
 
                 Return "0"
 
@@ -244,7 +244,7 @@ Partial Module SapGuiSwitch
 
             Case 38  '-> BSTR AccText  Setting value of AccText property
 
-                GetObject(inputValues(2)).AccText(inputValues(3))
+                GetObject(inputValues(2)).AccText = inputValues(3)
 
                 Return "0"
 
@@ -256,7 +256,7 @@ Partial Module SapGuiSwitch
 
             Case 40  '-> BSTR AccTextOnRequest  Setting value of AccTextOnRequest property
 
-                GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
 
                 Return "0"
 

@@ -43,7 +43,7 @@ Partial Module SapGuiSwitch
                 '*Output: textParam
             Case 6
                 '*Attribute Name
-                Call GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 '*Input: GuiNR, textParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -54,7 +54,7 @@ Partial Module SapGuiSwitch
                 '*Output: textParam
             Case 8
                 '*Attribute Type
-                Call GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 '*Input: GuiNR, textParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -67,7 +67,7 @@ Partial Module SapGuiSwitch
                 '*Output: numParam
             Case 10
                 '*Attribute TypeAsNumber
-                Call GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 '*Input: GuiNR, numParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -80,7 +80,7 @@ Partial Module SapGuiSwitch
                 '*Output: boolParam
             Case 12
                 '*Attribute ContainerType
-                Call GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 '*Input: GuiNR, boolParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -91,7 +91,7 @@ Partial Module SapGuiSwitch
                 '*Output: textParam
             Case 14
                 '*Attribute Id
-                Call GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 '*Input: GuiNR, textParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -110,7 +110,7 @@ Partial Module SapGuiSwitch
                 '*Output: textParam
             Case 17
                 '*Attribute Text
-                Call GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 '*Input: GuiNR, textParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -123,7 +123,7 @@ Partial Module SapGuiSwitch
                 '*Output: numParam
             Case 19
                 '*Attribute Width
-                Call GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
                 '*Input: GuiNR, numParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -134,7 +134,7 @@ Partial Module SapGuiSwitch
                 '*Output: numParam
             Case 21
                 '*Attribute Height
-                Call GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
                 '*Input: GuiNR, numParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -145,7 +145,7 @@ Partial Module SapGuiSwitch
                 '*Output: numParam
             Case 23
                 '*Attribute ScreenLeft
-                Call GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 '*Input: GuiNR, numParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -156,7 +156,7 @@ Partial Module SapGuiSwitch
                 '*Output: numParam
             Case 25
                 '*Attribute ScreenTop
-                Call GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 '*Input: GuiNR, numParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -167,7 +167,7 @@ Partial Module SapGuiSwitch
                 '*Output: textParam
             Case 27
                 '*Attribute Tooltip
-                Call GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 '*Input: GuiNR, textParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -178,7 +178,7 @@ Partial Module SapGuiSwitch
                 '*Output: boolParam
             Case 29
                 '*Attribute Changeable
-                Call GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 '*Input: GuiNR, boolParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -189,7 +189,7 @@ Partial Module SapGuiSwitch
                 '*Output: boolParam
             Case 31
                 '*Attribute Modified
-                Call GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
                 '*Input: GuiNR, boolParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -200,7 +200,7 @@ Partial Module SapGuiSwitch
                 '*Output: textParam
             Case 33
                 '*Attribute IconName
-                Call GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
                 '*Input: GuiNR, textParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -211,7 +211,7 @@ Partial Module SapGuiSwitch
                 '*Output: textParam
             Case 35
                 '*Attribute AccTooltip
-                Call GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                GetObject(inputValues(2)).AccTooltip = inputValues(3)
                 '*Input: GuiNR, textParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -227,7 +227,7 @@ Partial Module SapGuiSwitch
                 '*Output: textParam
             Case 38
                 '*Attribute AccText
-                Call GetObject(inputValues(2)).AccText(inputValues(3))
+                GetObject(inputValues(2)).AccText = inputValues(3)
                 '*Input: GuiNR, textParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -238,7 +238,7 @@ Partial Module SapGuiSwitch
                 '*Output: textParam
             Case 40
                 '*Attribute AccTextOnRequest
-                Call GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
                 '*Input: GuiNR, textParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -267,7 +267,7 @@ Partial Module SapGuiSwitch
                 '*Output: numParam
             Case 45
                 '*Attribute MaxLength
-                Call GetObject(inputValues(2)).MaxLength(CInt(inputValues(3)))
+                GetObject(inputValues(2)).MaxLength = CInt(inputValues(3))
                 '*Input: GuiNR, numParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -278,7 +278,7 @@ Partial Module SapGuiSwitch
                 '*Output: boolParam
             Case 47
                 '*Attribute Numerical
-                Call GetObject(inputValues(2)).Numerical(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Numerical = CBool(inputValues(3))
                 '*Input: GuiNR, boolParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -289,7 +289,7 @@ Partial Module SapGuiSwitch
                 '*Output: numParam
             Case 49
                 '*Attribute CaretPosition
-                Call GetObject(inputValues(2)).CaretPosition(CInt(inputValues(3)))
+                GetObject(inputValues(2)).CaretPosition = CInt(inputValues(3))
                 '*Input: GuiNR, numParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -300,7 +300,7 @@ Partial Module SapGuiSwitch
                 '*Output: boolParam
             Case 51
                 '*Attribute Required
-                Call GetObject(inputValues(2)).Required(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Required = CBool(inputValues(3))
                 '*Input: GuiNR, boolParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -311,7 +311,7 @@ Partial Module SapGuiSwitch
                 '*Output: boolParam
             Case 53
                 '*Attribute Highlighted
-                Call GetObject(inputValues(2)).Highlighted(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Highlighted = CBool(inputValues(3))
                 '*Input: GuiNR, boolParam
                 '*Output: -
                 callISapCTextField = "0"
@@ -322,7 +322,7 @@ Partial Module SapGuiSwitch
                 '*Output: boolParam
             Case 55
                 '*Attribute IsHotspot
-                Call GetObject(inputValues(2)).IsHotspot(CBool(inputValues(3)))
+                GetObject(inputValues(2)).IsHotspot = CBool(inputValues(3))
                 '*Input: GuiNR, boolParam
                 '*Output: -
                 callISapCTextField = "0"

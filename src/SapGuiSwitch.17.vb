@@ -48,21 +48,21 @@ Partial Module SapGuiSwitch
                 ' Setters return "0" without reading the value back.
                 Return GetObject(inputValues(2)).Name()
             Case 12
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
 
                 Return "0"
 
             Case 13
                 Return GetObject(inputValues(2)).Type()
             Case 14
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
 
                 Return "0"
 
             Case 15
                 Return GetObject(inputValues(2)).TypeAsNumber()
             Case 16
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
 
                 Return "0"
 
@@ -71,14 +71,14 @@ Partial Module SapGuiSwitch
             Case 18
                 ' CBool accepts "True", "False" or numeric text, and throws InvalidCastException
                 ' on anything else.
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
 
                 Return "0"
 
             Case 19
                 Return GetObject(inputValues(2)).Id()
             Case 20
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
 
                 Return "0"
 
@@ -88,70 +88,70 @@ Partial Module SapGuiSwitch
             Case 22
                 Return GetObject(inputValues(2)).Text()
             Case 23
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
 
                 Return "0"
 
             Case 24
                 Return GetObject(inputValues(2)).Width()
             Case 25
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
 
                 Return "0"
 
             Case 26
                 Return GetObject(inputValues(2)).Height()
             Case 27
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
 
                 Return "0"
 
             Case 28
                 Return GetObject(inputValues(2)).ScreenLeft()
             Case 29
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
 
                 Return "0"
 
             Case 30
                 Return GetObject(inputValues(2)).ScreenTop()
             Case 31
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
 
                 Return "0"
 
             Case 32
                 Return GetObject(inputValues(2)).Tooltip()
             Case 33
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
 
                 Return "0"
 
             Case 34
                 Return GetObject(inputValues(2)).Changeable()
             Case 35
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
 
                 Return "0"
 
             Case 36
                 Return GetObject(inputValues(2)).Modified()
             Case 37
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
 
                 Return "0"
 
             Case 38
                 Return GetObject(inputValues(2)).IconName()
             Case 39
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
 
                 Return "0"
 
             Case 40
                 Return GetObject(inputValues(2)).AccTooltip()
             Case 41
-                GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                GetObject(inputValues(2)).AccTooltip = inputValues(3)
 
                 Return "0"
 
@@ -161,14 +161,14 @@ Partial Module SapGuiSwitch
             Case 43
                 Return GetObject(inputValues(2)).AccText()
             Case 44
-                GetObject(inputValues(2)).AccText(inputValues(3))
+                GetObject(inputValues(2)).AccText = inputValues(3)
 
                 Return "0"
 
             Case 45
                 Return GetObject(inputValues(2)).AccTextOnRequest()
             Case 46
-                GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
 
                 Return "0"
 

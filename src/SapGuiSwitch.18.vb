@@ -50,15 +50,15 @@ Partial Module SapGuiSwitch
             Case 10  'Name (read-only); String, 247
                 Return GetObject(inputValues(2)).[Name]
             Case 11 'Name (write-only); String, 247
-                ' A setter passes the new value as an argument to the property. It answers "0"
-                ' only once that call returns without throwing.
-                GetObject(inputValues(2)).[Name](inputValues(3))
+                ' A setter assigns the new value to the property. It answers "0"
+                ' only once that assignment returns without throwing.
+                GetObject(inputValues(2)).[Name] = inputValues(3)
                 Return "0"
 
             Case 12  'Type (read-only); String, 247
                 Return GetObject(inputValues(2)).[Type]
             Case 13 'Type (write-only); String, 247
-                GetObject(inputValues(2)).[Type](inputValues(3))
+                GetObject(inputValues(2)).[Type] = inputValues(3)
                 Return "0"
 
             Case 14  'TypeAsNumber (read-only); Integer, 247
@@ -66,7 +66,7 @@ Partial Module SapGuiSwitch
                 ' comes back as text such as "120" and a flag as "True" or "False".
                 Return GetObject(inputValues(2)).[TypeAsNumber]
             Case 15 'TypeAsNumber (write-only); Integer, 247
-                GetObject(inputValues(2)).[TypeAsNumber](CInt(inputValues(3)))
+                GetObject(inputValues(2)).[TypeAsNumber] = CInt(inputValues(3))
                 Return "0"
 
             Case 16  'ContainerType (read-only); Boolean, 247
@@ -74,13 +74,13 @@ Partial Module SapGuiSwitch
             Case 17 'ContainerType (write-only); Boolean, 247
                 ' CBool accepts "True" or "False" in any letter case, and numeric text where "0"
                 ' gives False and any other number gives True. Any other text throws.
-                GetObject(inputValues(2)).[ContainerType](CBool(inputValues(3)))
+                GetObject(inputValues(2)).[ContainerType] = CBool(inputValues(3))
                 Return "0"
 
             Case 18  'Id (read-only); String, 247
                 Return GetObject(inputValues(2)).[Id]
             Case 19 'Id (write-only); String, 247
-                GetObject(inputValues(2)).[Id](inputValues(3))
+                GetObject(inputValues(2)).[Id] = inputValues(3)
                 Return "0"
 
             Case 20  'Parent (read-only); ISapCustomControl, 247
@@ -91,61 +91,61 @@ Partial Module SapGuiSwitch
             Case 21  'Text (read-only); String, 247
                 Return GetObject(inputValues(2)).[Text]
             Case 22 'Text (write-only); String, 247
-                GetObject(inputValues(2)).[Text](inputValues(3))
+                GetObject(inputValues(2)).[Text] = inputValues(3)
                 Return "0"
 
             Case 23  'Width (read-only); Integer, 247
                 Return GetObject(inputValues(2)).[Width]
             Case 24 'Width (write-only); Integer, 247
-                GetObject(inputValues(2)).[Width](CInt(inputValues(3)))
+                GetObject(inputValues(2)).[Width] = CInt(inputValues(3))
                 Return "0"
 
             Case 25  'Height (read-only); Integer, 247
                 Return GetObject(inputValues(2)).[Height]
             Case 26 'Height (write-only); Integer, 247
-                GetObject(inputValues(2)).[Height](CInt(inputValues(3)))
+                GetObject(inputValues(2)).[Height] = CInt(inputValues(3))
                 Return "0"
 
             Case 27  'ScreenLeft (read-only); Integer, 247
                 Return GetObject(inputValues(2)).[ScreenLeft]
             Case 28 'ScreenLeft (write-only); Integer, 247
-                GetObject(inputValues(2)).[ScreenLeft](CInt(inputValues(3)))
+                GetObject(inputValues(2)).[ScreenLeft] = CInt(inputValues(3))
                 Return "0"
 
             Case 29  'ScreenTop (read-only); Integer, 247
                 Return GetObject(inputValues(2)).[ScreenTop]
             Case 30 'ScreenTop (write-only); Integer, 247
-                GetObject(inputValues(2)).[ScreenTop](CInt(inputValues(3)))
+                GetObject(inputValues(2)).[ScreenTop] = CInt(inputValues(3))
                 Return "0"
 
             Case 31  'Tooltip (read-only); String, 247
                 Return GetObject(inputValues(2)).[Tooltip]
             Case 32 'Tooltip (write-only); String, 247
-                GetObject(inputValues(2)).[Tooltip](inputValues(3))
+                GetObject(inputValues(2)).[Tooltip] = inputValues(3)
                 Return "0"
 
             Case 33  'Changeable (read-only); Boolean, 8521
                 Return GetObject(inputValues(2)).[Changeable]
             Case 34 'Changeable (write-only); Boolean, 8521
-                GetObject(inputValues(2)).[Changeable](CBool(inputValues(3)))
+                GetObject(inputValues(2)).[Changeable] = CBool(inputValues(3))
                 Return "0"
 
             Case 35  'Modified (read-only); Boolean, 247
                 Return GetObject(inputValues(2)).[Modified]
             Case 36 'Modified (write-only); Boolean, 247
-                GetObject(inputValues(2)).[Modified](CBool(inputValues(3)))
+                GetObject(inputValues(2)).[Modified] = CBool(inputValues(3))
                 Return "0"
 
             Case 37  'IconName (read-only); String, 8521
                 Return GetObject(inputValues(2)).[IconName]
             Case 38 'IconName (write-only); String, 8521
-                GetObject(inputValues(2)).[IconName](inputValues(3))
+                GetObject(inputValues(2)).[IconName] = inputValues(3)
                 Return "0"
 
             Case 39  'AccTooltip (read-only); String, 8521
                 Return GetObject(inputValues(2)).[AccTooltip]
             Case 40 'AccTooltip (write-only); String, 8521
-                GetObject(inputValues(2)).[AccTooltip](inputValues(3))
+                GetObject(inputValues(2)).[AccTooltip] = inputValues(3)
                 Return "0"
 
             Case 41  'AccLabelCollection (read-only); ISapCustomControlCollection, 8521
@@ -154,13 +154,13 @@ Partial Module SapGuiSwitch
             Case 42  'AccText (read-only); String, 8521
                 Return GetObject(inputValues(2)).[AccText]
             Case 43 'AccText (write-only); String, 8521
-                GetObject(inputValues(2)).[AccText](inputValues(3))
+                GetObject(inputValues(2)).[AccText] = inputValues(3)
                 Return "0"
 
             Case 44  'AccTextOnRequest (read-only); String, 8521
                 Return GetObject(inputValues(2)).[AccTextOnRequest]
             Case 45 'AccTextOnRequest (write-only); String, 8521
-                GetObject(inputValues(2)).[AccTextOnRequest](inputValues(3))
+                GetObject(inputValues(2)).[AccTextOnRequest] = inputValues(3)
                 Return "0"
 
             Case 46  'ParentFrame (read-only); ISapCustomControl, 8521

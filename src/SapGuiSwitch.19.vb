@@ -64,12 +64,12 @@ Partial Module SapGuiSwitch
                 ' Property Get Name() As String
                 Return CStr(GetObject(inputValues(2)).Name)
 
-            ' Setters pass the new value as an argument on the late-bound member. The text is
+            ' Setters assign the new value to the late-bound member. The text is
             ' converted first with CInt or CBool where the property is numeric or Boolean, so a
             ' bad value throws before the element is touched.
             Case 12
                 ' Property Let Name(Name As String)
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
 
             Case 13
@@ -78,7 +78,7 @@ Partial Module SapGuiSwitch
 
             Case 14
                 ' Property Let Type(Type As String)
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
 
             Case 15
@@ -87,7 +87,7 @@ Partial Module SapGuiSwitch
 
             Case 16
                 ' Property Let TypeAsNumber(TypeAsNumber As Integer)
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
 
             Case 17
@@ -96,7 +96,7 @@ Partial Module SapGuiSwitch
 
             Case 18
                 ' Property Let ContainerType(ContainerType As Boolean)
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
 
             Case 19
@@ -105,7 +105,7 @@ Partial Module SapGuiSwitch
 
             Case 20
                 ' Property Let Id(Id As String)
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
 
             ' Parent, ParentFrame, Children and AccLabelCollection are returned as handles, like
@@ -122,7 +122,7 @@ Partial Module SapGuiSwitch
 
             Case 23
                 ' Property Let Text(Text As String)
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
 
             Case 24
@@ -131,7 +131,7 @@ Partial Module SapGuiSwitch
 
             Case 25
                 ' Property Let Width(Width As Integer)
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
                 Return "0"
 
             Case 26
@@ -140,7 +140,7 @@ Partial Module SapGuiSwitch
 
             Case 27
                 ' Property Let Height(Height As Integer)
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
                 Return "0"
 
             Case 28
@@ -149,7 +149,7 @@ Partial Module SapGuiSwitch
 
             Case 29
                 ' Property Let ScreenLeft(ScreenLeft As Integer)
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 Return "0"
 
             Case 30
@@ -158,7 +158,7 @@ Partial Module SapGuiSwitch
 
             Case 31
                 ' Property Let ScreenTop(ScreenTop As Integer)
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 Return "0"
 
             Case 32
@@ -167,7 +167,7 @@ Partial Module SapGuiSwitch
 
             Case 33
                 ' Property Let Tooltip(Tooltip As String)
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
 
             Case 34
@@ -176,7 +176,7 @@ Partial Module SapGuiSwitch
 
             Case 35
                 ' Property Let Changeable(Changeable As Boolean)
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
 
             Case 36
@@ -185,7 +185,7 @@ Partial Module SapGuiSwitch
 
             Case 37
                 ' Property Let Modified(Modified As Boolean)
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
                 Return "0"
 
             Case 38
@@ -194,7 +194,7 @@ Partial Module SapGuiSwitch
 
             Case 39
                 ' Property Let IconName(IconName As String)
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
                 Return "0"
 
             Case 40
@@ -203,7 +203,7 @@ Partial Module SapGuiSwitch
 
             Case 41
                 ' Property Let AccTooltip(AccTooltip As String)
-                GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                GetObject(inputValues(2)).AccTooltip = inputValues(3)
                 Return "0"
 
             Case 42
@@ -216,7 +216,7 @@ Partial Module SapGuiSwitch
 
             Case 44
                 ' Property Let AccText(AccText As String)
-                GetObject(inputValues(2)).AccText(inputValues(3))
+                GetObject(inputValues(2)).AccText = inputValues(3)
                 Return "0"
 
             Case 45
@@ -225,7 +225,7 @@ Partial Module SapGuiSwitch
 
             Case 46
                 ' Property Let AccTextOnRequest(AccTextOnRequest As String)
-                GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
                 Return "0"
 
             Case 47
@@ -242,7 +242,7 @@ Partial Module SapGuiSwitch
 
             Case 50
                 ' Property Let Title(Title As String)
-                GetObject(inputValues(2)).Title(inputValues(3))
+                GetObject(inputValues(2)).Title = inputValues(3)
                 Return "0"
 
             Case Else

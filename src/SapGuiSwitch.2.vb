@@ -414,7 +414,7 @@ Partial Module SapGuiSwitch
                 ' The argument is passed as the raw string with no conversion, unlike the numeric
                 ' arguments in cases 2, 3 and 6.
                 GetObject(inputValues(2)). _
-                    Text(inputValues(3))
+                    Text = inputValues(3)
                 Return "0"
             Case 15 'Tooltip
                 Return GetObject(inputValues(2)). _
@@ -427,26 +427,26 @@ Partial Module SapGuiSwitch
                     FocusDate
             Case 18 'FocusDate
                 GetObject(inputValues(2)). _
-                    FocusDate(inputValues(3))
+                    FocusDate = inputValues(3)
                 Return "0"
             Case 19 'FirstVisibleDate
                 Return GetObject(inputValues(2)). _
                     FirstVisibleDate
             Case 20 'FirstVisibleDate
                 GetObject(inputValues(2)). _
-                    FirstVisibleDate(inputValues(3))
+                    FirstVisibleDate = inputValues(3)
                 Return "0"
             Case 21 'SelectionInterval
                 Return GetObject(inputValues(2)).SelectionInterval
             Case 22 'SelectionInterval
-                GetObject(inputValues(2)).SelectionInterval(inputValues(3))
+                GetObject(inputValues(2)).SelectionInterval = inputValues(3)
                 Return "0"
             Case 23 'CalcInterval
                 Return GetObject(inputValues(2)). _
                     CalcInterval
             Case 24 'CalcInterval
                 GetObject(inputValues(2)). _
-                    CalcInterval(inputValues(3))
+                    CalcInterval = inputValues(3)
                 Return "0"
             Case 25 'ContextMenu
                 ' This is the largest request and needs eight elements, indexes 0 to 7. Indexes 3

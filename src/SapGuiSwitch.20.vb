@@ -52,9 +52,9 @@ Partial Module SapGuiSwitch
             Case 13:
                 callISAPDocumentContainerControlScripting = CStr(GetObject(inputValues(2)).Text)
             Case 14:
-                ' This passes the new text as an argument to Text, where case 13 reads the same
+                ' This assigns the new text to Text, where case 13 reads the same
                 ' member.
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 callISAPDocumentContainerControlScripting = "0"
             Case 15:
                 callISAPDocumentContainerControlScripting = CStr(GetObject(inputValues(2)).Tooltip)

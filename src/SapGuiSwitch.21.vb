@@ -25,35 +25,35 @@ Partial Module SapGuiSwitch
                 Return PutObject(GetObject(inputValues(2)).NewEnum())
             Case 5
                 '--- NewEnum
-                GetObject(inputValues(2)).NewEnum(ValueOf(inputValues(3)))
+                GetObject(inputValues(2)).NewEnum = ValueOf(inputValues(3))
                 Return "0"
             Case 6
                 '--- Count
                 Return GetObject(inputValues(2)).Count()
             Case 7
                 '--- Count
-                GetObject(inputValues(2)).Count(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Count = CInt(inputValues(3))
                 Return "0"
             Case 8
                 '--- Length
                 Return GetObject(inputValues(2)).Length()
             Case 9
                 '--- Length
-                GetObject(inputValues(2)).Length(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Length = CInt(inputValues(3))
                 Return "0"
             Case 10
                 '--- Type
                 Return GetObject(inputValues(2)).Type()
             Case 11
                 '--- Type
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 12
                 '--- TypeAsNumber
                 Return GetObject(inputValues(2)).TypeAsNumber()
             Case 13
                 '--- TypeAsNumber
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
             Case Else
                 ' Unknown member numbers answer "0" and are not reported as errors.
@@ -110,35 +110,35 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Name()
             Case 12
                 '--- Name
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 13
                 '--- Type
                 Return GetObject(inputValues(2)).Type()
             Case 14
                 '--- Type
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 15
                 '--- TypeAsNumber
                 Return GetObject(inputValues(2)).TypeAsNumber()
             Case 16
                 '--- TypeAsNumber
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
             Case 17
                 '--- ContainerType
                 Return GetObject(inputValues(2)).ContainerType()
             Case 18
                 '--- ContainerType
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
             Case 19
                 '--- Id
                 Return GetObject(inputValues(2)).Id()
             Case 20
                 '--- Id
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 21
                 '--- Parent
@@ -148,70 +148,70 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Text()
             Case 23
                 '--- Text
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 24
                 '--- Width
                 Return GetObject(inputValues(2)).Width()
             Case 25
                 '--- Width
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
                 Return "0"
             Case 26
                 '--- Height
                 Return GetObject(inputValues(2)).Height()
             Case 27
                 '--- Height
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
                 Return "0"
             Case 28
                 '--- ScreenLeft
                 Return GetObject(inputValues(2)).ScreenLeft()
             Case 29
                 '--- ScreenLeft
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 Return "0"
             Case 30
                 '--- ScreenTop
                 Return GetObject(inputValues(2)).ScreenTop()
             Case 31
                 '--- ScreenTop
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 Return "0"
             Case 32
                 '--- Tooltip
                 Return GetObject(inputValues(2)).Tooltip()
             Case 33
                 '--- Tooltip
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
             Case 34
                 '--- Changeable
                 Return GetObject(inputValues(2)).Changeable()
             Case 35
                 '--- Changeable
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
             Case 36
                 '--- Modified
                 Return GetObject(inputValues(2)).Modified()
             Case 37
                 '--- Modified
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
                 Return "0"
             Case 38
                 '--- IconName
                 Return GetObject(inputValues(2)).IconName()
             Case 39
                 '--- IconName
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
                 Return "0"
             Case 40
                 '--- AccTooltip
                 Return GetObject(inputValues(2)).AccTooltip()
             Case 41
                 '--- AccTooltip
-                GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                GetObject(inputValues(2)).AccTooltip = inputValues(3)
                 Return "0"
             Case 42
                 '--- AccLabelCollection
@@ -221,14 +221,14 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).AccText()
             Case 44
                 '--- AccText
-                GetObject(inputValues(2)).AccText(inputValues(3))
+                GetObject(inputValues(2)).AccText = inputValues(3)
                 Return "0"
             Case 45
                 '--- AccTextOnRequest
                 Return GetObject(inputValues(2)).AccTextOnRequest()
             Case 46
                 '--- AccTextOnRequest
-                GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
                 Return "0"
             Case 47
                 '--- ParentFrame

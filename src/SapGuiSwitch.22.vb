@@ -120,7 +120,7 @@ Partial Module SapGuiSwitch
             '14 Text (Property Set)
             '15 Eigenschaft Syntax= Text = value
             Case 14
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
 
             '15 Tooltip (Property)

@@ -184,115 +184,115 @@ Partial Module SapGuiSwitch
                 ' and 54 sets it.
                 Return GetObject(inputValues(2)).Name()
             Case 54 'Name
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 55 'Type as string
                 Return GetObject(inputValues(2)).Type()
             Case 56 'Type as string
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 57 'SubType
                 Return GetObject(inputValues(2)).SubType()
             Case 58 'SubType
-                GetObject(inputValues(2)).SubType(inputValues(3))
+                GetObject(inputValues(2)).SubType = inputValues(3)
                 Return "0"
             Case 59 'Id
                 Return GetObject(inputValues(2)).Id()
             Case 60 'Id
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 61 'Text
                 Return GetObject(inputValues(2)).Text()
             Case 62 'Text
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 63 'Tooltip
                 Return GetObject(inputValues(2)).Tooltip()
             Case 64 'Tooltip
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
             Case 65 'Changeable
                 Return GetObject(inputValues(2)).Changeable()
             Case 66 'Changeable
                 ' inputValues(3) follows the same CBool rules as case 20.
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
             Case 67 'CurrentCellRow
                 Return GetObject(inputValues(2)).CurrentCellRow()
             Case 68 'CurrentCellRow
-                GetObject(inputValues(2)).CurrentCellRow(CInt(inputValues(3)))
+                GetObject(inputValues(2)).CurrentCellRow = CInt(inputValues(3))
                 Return "0"
             Case 69 'CurrentCellColumn
                 Return GetObject(inputValues(2)).CurrentCellColumn()
             Case 70 'CurrentCellColumn
-                GetObject(inputValues(2)).CurrentCellColumn(inputValues(3))
+                GetObject(inputValues(2)).CurrentCellColumn = inputValues(3)
                 Return "0"
             Case 71 'SelectedColumns as string()
                 Return PutObject(GetObject(inputValues(2)).SelectedColumns())
             Case 72 'SelectedColumns as string()
                 ' The array argument arrives as text and goes through ValueOf before it is
                 ' applied. Cases 78 and 82 do the same.
-                GetObject(inputValues(2)).SelectedColumns(ValueOf(inputValues(3)))
+                GetObject(inputValues(2)).SelectedColumns = ValueOf(inputValues(3))
                 Return "0"
             Case 73 'SelectedRows
                 Return GetObject(inputValues(2)).SelectedRows()
             Case 74 'SelectedRows
-                GetObject(inputValues(2)).SelectedRows(inputValues(3))
+                GetObject(inputValues(2)).SelectedRows = inputValues(3)
                 Return "0"
             Case 75 'FirstVisibleRow
                 Return GetObject(inputValues(2)).FirstVisibleRow()
             Case 76 'FirstVisibleRow
-                GetObject(inputValues(2)).FirstVisibleRow(CInt(inputValues(3)))
+                GetObject(inputValues(2)).FirstVisibleRow = CInt(inputValues(3))
                 Return "0"
             Case 77 'ColumnOrder as string()
                 Return PutObject(GetObject(inputValues(2)).ColumnOrder())
             Case 78 'ColumnOrder as string()
-                GetObject(inputValues(2)).ColumnOrder(ValueOf(inputValues(3)))
+                GetObject(inputValues(2)).ColumnOrder = ValueOf(inputValues(3))
                 Return "0"
             Case 79 'FirstVisibleColumn
                 Return GetObject(inputValues(2)).FirstVisibleColumn()
             Case 80 'FirstVisibleColumn
-                GetObject(inputValues(2)).FirstVisibleColumn(inputValues(3))
+                GetObject(inputValues(2)).FirstVisibleColumn = inputValues(3)
                 Return "0"
             Case 81 'SelectedCells as string()
                 Return PutObject(GetObject(inputValues(2)).SelectedCells())
             Case 82 'SelectedCells as string()
-                GetObject(inputValues(2)).SelectedCells(ValueOf(inputValues(3)))
+                GetObject(inputValues(2)).SelectedCells = ValueOf(inputValues(3))
                 Return "0"
             Case 83 'Title
                 Return GetObject(inputValues(2)).Title()
             Case 84 'Title
-                GetObject(inputValues(2)).Title(inputValues(3))
+                GetObject(inputValues(2)).Title = inputValues(3)
                 Return "0"
             Case 85 'ToolbarButtonCount
                 Return GetObject(inputValues(2)).ToolbarButtonCount()
             Case 86 'ToolbarButtonCount
-                GetObject(inputValues(2)).ToolbarButtonCount(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ToolbarButtonCount = CInt(inputValues(3))
                 Return "0"
             Case 87 'FrozenColumnCount
                 Return GetObject(inputValues(2)).FrozenColumnCount()
             Case 88 'FrozenColumnCount
-                GetObject(inputValues(2)).FrozenColumnCount(CInt(inputValues(3)))
+                GetObject(inputValues(2)).FrozenColumnCount = CInt(inputValues(3))
                 Return "0"
             Case 89 'RowCount
                 Return GetObject(inputValues(2)).RowCount()
             Case 90 'RowCount
-                GetObject(inputValues(2)).RowCount(CInt(inputValues(3)))
+                GetObject(inputValues(2)).RowCount = CInt(inputValues(3))
                 Return "0"
             Case 91 'ColumnCount
                 Return GetObject(inputValues(2)).ColumnCount()
             Case 92 'ColumnCount
-                GetObject(inputValues(2)).ColumnCount(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ColumnCount = CInt(inputValues(3))
                 Return "0"
             Case 93 'SelectionMode
                 Return GetObject(inputValues(2)).SelectionMode()
             Case 94 'SelectionMode
-                GetObject(inputValues(2)).SelectionMode(inputValues(3))
+                GetObject(inputValues(2)).SelectionMode = inputValues(3)
                 Return "0"
             Case 95 'VisibleRowCount
                 Return GetObject(inputValues(2)).VisibleRowCount()
             Case 96 'VisibleRowCount
-                GetObject(inputValues(2)).VisibleRowCount(CInt(inputValues(3)))
+                GetObject(inputValues(2)).VisibleRowCount = CInt(inputValues(3))
                 Return "0"
 
             Case Else

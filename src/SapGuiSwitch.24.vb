@@ -26,7 +26,7 @@ Partial Module SapGuiSwitch
             Case 11 : Return GetObject(inputValues(2)).SubType
             Case 12 : Return GetObject(inputValues(2)).Id
             Case 13 : Return GetObject(inputValues(2)).Text
-            Case 14 : GetObject(inputValues(2)).Text(inputValues(3))
+            Case 14 : GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 15 : Return GetObject(inputValues(2)).Tooltip
             Case 16 : Return GetObject(inputValues(2)).Changeable
@@ -55,25 +55,25 @@ Partial Module SapGuiSwitch
             Case 3 : GetObject(inputValues(2)).ContextMenu()
                 Return "0"
             Case 4 : Return GetObject(inputValues(2)).Name
-            Case 5 : GetObject(inputValues(2)).Name(inputValues(3))
+            Case 5 : GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 6 : Return GetObject(inputValues(2)).Type
-            Case 7 : GetObject(inputValues(2)).Type(inputValues(3))
+            Case 7 : GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 8 : Return GetObject(inputValues(2)).SubType
-            Case 9 : GetObject(inputValues(2)).SubType(inputValues(3))
+            Case 9 : GetObject(inputValues(2)).SubType = inputValues(3)
                 Return "0"
             Case 10 : Return GetObject(inputValues(2)).Id
-            Case 11 : GetObject(inputValues(2)).Id(inputValues(3))
+            Case 11 : GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 12 : Return GetObject(inputValues(2)).Text
-            Case 13 : GetObject(inputValues(2)).Text(inputValues(3))
+            Case 13 : GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 14 : Return GetObject(inputValues(2)).Tooltip
-            Case 15 : GetObject(inputValues(2)).Tooltip(inputValues(3))
+            Case 15 : GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
             Case 16 : Return GetObject(inputValues(2)).Changeable
-            Case 17 : GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+            Case 17 : GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
             ' An unknown mode does nothing yet still returns "0".
             Case Else : Return "0"

@@ -37,8 +37,8 @@ Partial Module SapGuiSwitch
 
 
       Case 6
-        ' Calling the member with an argument writes it; the matching read is the case before.
-        GetObject(inputValues(2)).Name(inputValues(3))
+        ' Assigning the member writes it; the matching read is the case before.
+        GetObject(inputValues(2)).Name = inputValues(3)
         Return "0"
 
 
@@ -47,7 +47,7 @@ Partial Module SapGuiSwitch
 
 
       Case 8
-        GetObject(inputValues(2)).Type(inputValues(3))
+        GetObject(inputValues(2)).Type = inputValues(3)
         Return "0"
 
 
@@ -56,7 +56,7 @@ Partial Module SapGuiSwitch
 
 
       Case 10
-        GetObject(inputValues(2)).TypeAsNumber(CType(inputValues(3), Integer))
+        GetObject(inputValues(2)).TypeAsNumber = CType(inputValues(3), Integer)
         Return "0"
 
 
@@ -65,7 +65,7 @@ Partial Module SapGuiSwitch
 
 
       Case 12
-        GetObject(inputValues(2)).ContainerType(CType(inputValues(3), Boolean))
+        GetObject(inputValues(2)).ContainerType = CType(inputValues(3), Boolean)
         Return "0"
 
 
@@ -74,7 +74,7 @@ Partial Module SapGuiSwitch
 
 
       Case 14
-        GetObject(inputValues(2)).Id(inputValues(3))
+        GetObject(inputValues(2)).Id = inputValues(3)
         Return "0"
 
 
@@ -87,7 +87,7 @@ Partial Module SapGuiSwitch
 
 
       Case 17
-        GetObject(inputValues(2)).Text(inputValues(3))
+        GetObject(inputValues(2)).Text = inputValues(3)
         Return "0"
 
 
@@ -96,7 +96,7 @@ Partial Module SapGuiSwitch
 
 
       Case 19
-        GetObject(inputValues(2)).Width(CType(inputValues(3), Integer))
+        GetObject(inputValues(2)).Width = CType(inputValues(3), Integer)
         Return "0"
 
 
@@ -105,7 +105,7 @@ Partial Module SapGuiSwitch
 
 
       Case 21
-        GetObject(inputValues(2)).Height(CType(inputValues(3), Integer))
+        GetObject(inputValues(2)).Height = CType(inputValues(3), Integer)
         Return "0"
 
 
@@ -114,7 +114,7 @@ Partial Module SapGuiSwitch
 
 
       Case 23
-        GetObject(inputValues(2)).ScreenLeft(CType(inputValues(3), Integer))
+        GetObject(inputValues(2)).ScreenLeft = CType(inputValues(3), Integer)
         Return "0"
 
 
@@ -123,7 +123,7 @@ Partial Module SapGuiSwitch
 
 
       Case 25
-        GetObject(inputValues(2)).ScreenTop(CType(inputValues(3), Integer))
+        GetObject(inputValues(2)).ScreenTop = CType(inputValues(3), Integer)
         Return "0"
 
 
@@ -132,7 +132,7 @@ Partial Module SapGuiSwitch
 
 
       Case 27
-        GetObject(inputValues(2)).Tooltip(inputValues(3))
+        GetObject(inputValues(2)).Tooltip = inputValues(3)
         Return "0"
 
 
@@ -145,7 +145,7 @@ Partial Module SapGuiSwitch
       Case 29
         ' CType also accepts numeric text here: "0" gives False and any other number gives True.
         ' Other text throws.
-        GetObject(inputValues(2)).Changeable(CType(inputValues(3), Boolean))
+        GetObject(inputValues(2)).Changeable = CType(inputValues(3), Boolean)
         Return "0"
 
 
@@ -154,7 +154,7 @@ Partial Module SapGuiSwitch
 
 
       Case 31
-        GetObject(inputValues(2)).Modified(CType(inputValues(3), Boolean))
+        GetObject(inputValues(2)).Modified = CType(inputValues(3), Boolean)
         Return "0"
 
 
@@ -163,7 +163,7 @@ Partial Module SapGuiSwitch
 
 
       Case 33
-        GetObject(inputValues(2)).IconName(inputValues(3))
+        GetObject(inputValues(2)).IconName = inputValues(3)
         Return "0"
 
 
@@ -172,7 +172,7 @@ Partial Module SapGuiSwitch
 
 
       Case 35
-        GetObject(inputValues(2)).AccTooltip(inputValues(3))
+        GetObject(inputValues(2)).AccTooltip = inputValues(3)
         Return "0"
 
 
@@ -185,7 +185,7 @@ Partial Module SapGuiSwitch
 
 
       Case 38
-        GetObject(inputValues(2)).AccText(inputValues(3))
+        GetObject(inputValues(2)).AccText = inputValues(3)
         Return "0"
 
 
@@ -194,7 +194,7 @@ Partial Module SapGuiSwitch
 
 
       Case 40
-        GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+        GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
         Return "0"
 
 
@@ -207,7 +207,7 @@ Partial Module SapGuiSwitch
 
 
       Case 43
-        GetObject(inputValues(2)).MaxLength(CType(inputValues(3), Integer))
+        GetObject(inputValues(2)).MaxLength = CType(inputValues(3), Integer)
         Return "0"
 
 
@@ -216,7 +216,7 @@ Partial Module SapGuiSwitch
 
 
       Case 45
-        GetObject(inputValues(2)).Numerical(CType(inputValues(3), Boolean))
+        GetObject(inputValues(2)).Numerical = CType(inputValues(3), Boolean)
         Return "0"
 
 
@@ -225,7 +225,7 @@ Partial Module SapGuiSwitch
 
 
       Case 47
-        GetObject(inputValues(2)).CaretPosition(CType(inputValues(3), Integer))
+        GetObject(inputValues(2)).CaretPosition = CType(inputValues(3), Integer)
         Return "0"
 
 
@@ -234,7 +234,7 @@ Partial Module SapGuiSwitch
 
 
       Case 49
-        GetObject(inputValues(2)).Highlighted(CType(inputValues(3), Boolean))
+        GetObject(inputValues(2)).Highlighted = CType(inputValues(3), Boolean)
         Return "0"
 
 
@@ -243,7 +243,7 @@ Partial Module SapGuiSwitch
 
 
       Case 51
-        GetObject(inputValues(2)).IsLeftLabel(CType(inputValues(3), Boolean))
+        GetObject(inputValues(2)).IsLeftLabel = CType(inputValues(3), Boolean)
         Return "0"
 
 
@@ -252,7 +252,7 @@ Partial Module SapGuiSwitch
 
 
       Case 53
-        GetObject(inputValues(2)).IsRightLabel(CType(inputValues(3), Boolean))
+        GetObject(inputValues(2)).IsRightLabel = CType(inputValues(3), Boolean)
         Return "0"
 
 
@@ -261,7 +261,7 @@ Partial Module SapGuiSwitch
 
 
       Case 55
-        GetObject(inputValues(2)).IsHotspot(CType(inputValues(3), Boolean))
+        GetObject(inputValues(2)).IsHotspot = CType(inputValues(3), Boolean)
         Return "0"
       ' Unknown command numbers return "0", the same answer a successful setter gives, so the
       ' caller cannot tell them apart.

@@ -93,37 +93,37 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Name
 
             Case 21
-                ' Setters pass the new value as an argument on a late-bound call, resolved when it
+                ' Setters assign the new value through a late-bound set, resolved when it
                 ' runs.
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 callISapMainWindowTarget = "0"
 
             Case 22
                 Return GetObject(inputValues(2)).Type
 
             Case 23
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 callISapMainWindowTarget = "0"
 
             Case 24
                 Return GetObject(inputValues(2)).TypeAsNumber
 
             Case 25
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             Case 26
                 Return GetObject(inputValues(2)).ContainerType
 
             Case 27
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             Case 28
                 Return GetObject(inputValues(2)).Id
 
             Case 29
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 callISapMainWindowTarget = "0"
 
             Case 30
@@ -135,84 +135,84 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Width
 
             Case 32
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             Case 33
                 Return GetObject(inputValues(2)).Height
 
             Case 34
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             Case 35
                 Return GetObject(inputValues(2)).ScreenLeft
 
             Case 36
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             Case 37
                 Return GetObject(inputValues(2)).ScreenTop
 
             Case 38
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             Case 39
                 Return GetObject(inputValues(2)).WorkingPaneWidth
 
             Case 40
-                GetObject(inputValues(2)).WorkingPaneWidth(CInt(inputValues(3)))
+                GetObject(inputValues(2)).WorkingPaneWidth = CInt(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             Case 41
                 Return GetObject(inputValues(2)).WorkingPaneHeight
 
             Case 42
-                GetObject(inputValues(2)).WorkingPaneHeight(CInt(inputValues(3)))
+                GetObject(inputValues(2)).WorkingPaneHeight = CInt(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             Case 43
                 Return GetObject(inputValues(2)).Text
 
             Case 44
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 callISapMainWindowTarget = "0"
 
             Case 45
                 Return GetObject(inputValues(2)).Tooltip
 
             Case 46
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 callISapMainWindowTarget = "0"
 
             Case 47
                 Return GetObject(inputValues(2)).Changeable
 
             Case 48
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             Case 49
                 Return GetObject(inputValues(2)).Modified
 
             Case 50
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             Case 51
                 Return GetObject(inputValues(2)).IconName
 
             Case 52
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
                 callISapMainWindowTarget = "0"
 
             Case 53
                 Return GetObject(inputValues(2)).ElementVisualizationMode
 
             Case 54
-                GetObject(inputValues(2)).ElementVisualizationMode(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ElementVisualizationMode = CBool(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             Case 55
@@ -222,14 +222,14 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Iconic
 
             Case 57
-                GetObject(inputValues(2)).Iconic(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Iconic = CBool(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             Case 58
                 Return GetObject(inputValues(2)).Handle
 
             Case 59
-                GetObject(inputValues(2)).Handle(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Handle = CInt(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             Case 60
@@ -242,28 +242,28 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).ToolbarVisible
 
             Case 63
-                GetObject(inputValues(2)).ToolbarVisible(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ToolbarVisible = CBool(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             Case 64
                 Return GetObject(inputValues(2)).StatusbarVisible
 
             Case 65
-                GetObject(inputValues(2)).StatusbarVisible(CBool(inputValues(3)))
+                GetObject(inputValues(2)).StatusbarVisible = CBool(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             Case 66
                 Return GetObject(inputValues(2)).ButtonbarVisible
 
             Case 67
-                GetObject(inputValues(2)).ButtonbarVisible(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ButtonbarVisible = CBool(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             Case 68
                 Return GetObject(inputValues(2)).TitlebarVisible
 
             Case 69
-                GetObject(inputValues(2)).TitlebarVisible(CBool(inputValues(3)))
+                GetObject(inputValues(2)).TitlebarVisible = CBool(inputValues(3))
                 callISapMainWindowTarget = "0"
 
             ' Unknown action numbers also return "0", so callers cannot tell them apart from a

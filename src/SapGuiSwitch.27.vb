@@ -69,7 +69,7 @@ Partial Module SapGuiSwitch
 
             Case 14
                 ' This writes inputValues(3) as the text; case 13 reads it.
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return ("0")
 
 

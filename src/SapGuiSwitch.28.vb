@@ -65,89 +65,89 @@ Partial Module SapGuiSwitch
             Case 19 'Name property read
                 Return GetObject(inputValues(2)).Name
             Case 20 'Name property write
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 21 'Type property read
                 Return GetObject(inputValues(2)).Type
             Case 22 'Type property write
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 23 'TypeAsNumber property read
                 Return GetObject(inputValues(2)).TypeAsNumber
             Case 24 'TypeAsNumber property write
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
             Case 25 'ContainerType read
                 Return GetObject(inputValues(2)).ContainerType
             Case 26 'ContainerType write
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
             Case 27 'Id read
                 Return GetObject(inputValues(2)).Id
             Case 28 'Id write
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 29 'Parent read
                 Return PutObject(GetObject(inputValues(2)).Parent)
             Case 30 'Text read
                 Return GetObject(inputValues(2)).Text
             Case 31 'Text write
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 32 'Width read
                 Return GetObject(inputValues(2)).Width
             Case 33 'Width write
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
                 Return "0"
             Case 34 'Height read
                 Return GetObject(inputValues(2)).Height
             Case 35 'Height write
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
                 Return "0"
             Case 36 'ScreenLeft read
                 Return GetObject(inputValues(2)).ScreenLeft
             Case 37 'ScreenLeft write
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 Return "0"
             Case 38 'ScreenTop read
                 Return GetObject(inputValues(2)).ScreenTop
             Case 39 'ScreenTop write
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 Return "0"
             Case 40 'WorkingPaneWidth read
                 Return GetObject(inputValues(2)).WorkingPaneWidth
             Case 41 'WorkingPaneWidth write
-                GetObject(inputValues(2)).WorkingPaneWidth(CInt(inputValues(3)))
+                GetObject(inputValues(2)).WorkingPaneWidth = CInt(inputValues(3))
                 Return "0"
             Case 42 'WorkingPaneHeight read
                 Return GetObject(inputValues(2)).WorkingPaneHeight
             Case 43 'WorkingPaneHeight write
-                GetObject(inputValues(2)).WorkingPaneHeight(CInt(inputValues(3)))
+                GetObject(inputValues(2)).WorkingPaneHeight = CInt(inputValues(3))
                 Return "0"
             Case 44 'Tooltip read
                 Return GetObject(inputValues(2)).Tooltip
             Case 45 'Tooltip write
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
             Case 46 'Changeable read
                 Return GetObject(inputValues(2)).Changeable
             Case 47 'Changeable write
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
             Case 48 'Modified read
                 Return GetObject(inputValues(2)).Modified
             Case 49 'Modified write
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
                 Return "0"
             Case 50 'IconName read
                 Return GetObject(inputValues(2)).IconName
             Case 51 'IconName write
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
                 Return "0"
             Case 52 'ElementVisualizationMode read
                 Return GetObject(inputValues(2)).ElementVisualizationMode
             Case 53 'ElementVisualizationMode write
-                GetObject(inputValues(2)).ElementVisualizationMode(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ElementVisualizationMode = CBool(inputValues(3))
                 Return "0"
             Case 54 'Children read
                 ' The whole collection is stored under one reference, not one reference per child.
@@ -155,12 +155,12 @@ Partial Module SapGuiSwitch
             Case 55 'Iconic read
                 Return GetObject(inputValues(2)).Iconic
             Case 56 'Iconic write
-                GetObject(inputValues(2)).Iconic(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Iconic = CBool(inputValues(3))
                 Return "0"
             Case 57 'Handle read
                 Return GetObject(inputValues(2)).Handle
             Case 58 'Handle write
-                GetObject(inputValues(2)).Handle(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Handle = CInt(inputValues(3))
                 Return "0"
             Case 59 'SystemFocus
                 Return PutObject(GetObject(inputValues(2)).SystemFocus)

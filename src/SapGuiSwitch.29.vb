@@ -119,7 +119,7 @@ Partial Module SapGuiSwitch
                 '  TYP 14
             Case 14       '  $IS_SAP_GUI_CTRL.UIScriptingControl uiControl_set_Text 50762540 "2"
                 '  "0"
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 ' Text is assigned the raw argument string, with no ValueOf conversion.
                 Return "0"
 

@@ -55,7 +55,7 @@ Partial Module SapGuiSwitch
 
             Case 14 ' Text() As String
                 ' Writes inputValues(3) as the new text; case 13 is the read.
-                SapGuiController.GetObject(inputValues(2)).Text(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
 
             Case 15 ' Tooltip() As String

@@ -82,39 +82,39 @@ Partial Module SapGuiSwitch
                 ' return "0".
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Name)
             Case 20
-                SapGuiController.GetObject(inputValues(2)).Name(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 21
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Type)
             Case 22
-                SapGuiController.GetObject(inputValues(2)).Type(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 23
                 Return CStr(SapGuiController.GetObject(inputValues(2)).SubType)
             Case 24
-                SapGuiController.GetObject(inputValues(2)).SubType(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).SubType = inputValues(3)
                 Return "0"
             Case 25
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Id)
             Case 26
-                SapGuiController.GetObject(inputValues(2)).Id(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 27
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Text)
             Case 28
-                SapGuiController.GetObject(inputValues(2)).Text(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 29
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Tooltip)
             Case 30
-                SapGuiController.GetObject(inputValues(2)).Tooltip(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
             Case 31
                 ' CStr of a Boolean yields "True" or "False", not "1" or "0", so a caller cannot
                 ' confuse this with the "0" other commands return.
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Changeable)
             Case 32
-                SapGuiController.GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                SapGuiController.GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
             ' An unknown code returns "0" like a completed action, so the caller cannot tell it
             ' apart from success.

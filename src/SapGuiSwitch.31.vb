@@ -28,19 +28,19 @@ Partial Module SapGuiSwitch
             Case 5
                 Return GetObject(inputValues(2)).Name
             Case 6
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
 
             Case 7
                 Return GetObject(inputValues(2)).Type
             Case 8
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
 
             Case 9
                 Return GetObject(inputValues(2)).TypeAsNumber
             Case 10
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
 
             Case 11
@@ -48,14 +48,14 @@ Partial Module SapGuiSwitch
             Case 12
                 ' CBool accepts "True", "False" or numeric text, where zero means False; any other
                 ' text throws InvalidCastException.
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
 
             Case 13
                 Return GetObject(inputValues(2)).Id
 
             Case 14
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
 
             Case 15
@@ -66,61 +66,61 @@ Partial Module SapGuiSwitch
             Case 16
                 Return GetObject(inputValues(2)).Text
             Case 17
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
 
             Case 18
                 Return GetObject(inputValues(2)).Width
             Case 19
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
                 Return "0"
 
             Case 20
                 Return GetObject(inputValues(2)).Height
             Case 21
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
                 Return "0"
 
             Case 22
                 Return GetObject(inputValues(2)).ScreenLeft
             Case 23
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 Return "0"
 
             Case 24
                 Return GetObject(inputValues(2)).ScreenTop
             Case 25
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 Return "0"
 
             Case 26
                 Return GetObject(inputValues(2)).Tooltip
             Case 27
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
 
             Case 28
                 Return GetObject(inputValues(2)).Changeable
             Case 29
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
 
             Case 30
                 Return GetObject(inputValues(2)).Modified
             Case 31
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
                 Return "0"
 
             Case 32
                 Return GetObject(inputValues(2)).IconName
             Case 33
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
                 Return "0"
 
             Case 34
                 Return GetObject(inputValues(2)).AccTooltip
             Case 35
-                GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                GetObject(inputValues(2)).AccTooltip = inputValues(3)
                 Return "0"
 
             Case 36
@@ -129,13 +129,13 @@ Partial Module SapGuiSwitch
             Case 37
                 Return GetObject(inputValues(2)).AccText
             Case 38
-                GetObject(inputValues(2)).AccText(inputValues(3))
+                GetObject(inputValues(2)).AccText = inputValues(3)
                 Return "0"
 
             Case 39
                 Return GetObject(inputValues(2)).AccTextOnRequest
             Case 40
-                GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
                 Return "0"
 
             Case 41
@@ -144,7 +144,7 @@ Partial Module SapGuiSwitch
             Case 42
                 Return GetObject(inputValues(2)).Opened
             Case 43
-                GetObject(inputValues(2)).Opened(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Opened = CBool(inputValues(3))
                 Return "0"
 
         End Select

@@ -29,91 +29,91 @@ Partial Module SapGuiSwitch
             Case 5
                 Return CStr(GetObject(inputValues(2)).Name())
             Case 6
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 7
                 Return CStr(GetObject(inputValues(2)).Type())
             Case 8
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 9
                 Return CStr(GetObject(inputValues(2)).TypeAsNumber())
             Case 10
-                GetObject(inputValues(2)).TypeAsNumber(CType(inputValues(3), Integer))
+                GetObject(inputValues(2)).TypeAsNumber = CType(inputValues(3), Integer)
                 Return "0"
             Case 11
                 Return CStr(GetObject(inputValues(2)).ContainerType())
             Case 12
-                GetObject(inputValues(2)).ContainerType(CType(inputValues(3), Boolean))
+                GetObject(inputValues(2)).ContainerType = CType(inputValues(3), Boolean)
                 Return "0"
             Case 13
                 Return CStr(GetObject(inputValues(2)).Id())
             Case 14
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 15
                 Return PutObject(GetObject(inputValues(2)).Parent())
             Case 16
                 Return CStr(GetObject(inputValues(2)).Text())
             Case 17
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 18
                 Return CStr(GetObject(inputValues(2)).Width())
             Case 19
-                GetObject(inputValues(2)).Width(CType(inputValues(3), Integer))
+                GetObject(inputValues(2)).Width = CType(inputValues(3), Integer)
                 Return "0"
             Case 20
                 Return CStr(GetObject(inputValues(2)).Height())
             Case 21
-                GetObject(inputValues(2)).Height(CType(inputValues(3), Integer))
+                GetObject(inputValues(2)).Height = CType(inputValues(3), Integer)
                 Return "0"
             Case 22
                 Return CStr(GetObject(inputValues(2)).ScreenLeft())
             Case 23
-                GetObject(inputValues(2)).ScreenLeft(CType(inputValues(3), Integer))
+                GetObject(inputValues(2)).ScreenLeft = CType(inputValues(3), Integer)
                 Return "0"
             Case 24
                 Return CStr(GetObject(inputValues(2)).ScreenTop())
             Case 25
-                GetObject(inputValues(2)).ScreenTop(CType(inputValues(3), Integer))
+                GetObject(inputValues(2)).ScreenTop = CType(inputValues(3), Integer)
                 Return "0"
             Case 26
                 Return CStr(GetObject(inputValues(2)).Tooltip())
             Case 27
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
             Case 28
                 Return CStr(GetObject(inputValues(2)).Changeable())
             Case 29
-                GetObject(inputValues(2)).Changeable(CType(inputValues(3), Boolean))
+                GetObject(inputValues(2)).Changeable = CType(inputValues(3), Boolean)
                 Return "0"
             Case 30
                 Return CStr(GetObject(inputValues(2)).Modified())
             Case 31
-                GetObject(inputValues(2)).Modified(CType(inputValues(3), Boolean))
+                GetObject(inputValues(2)).Modified = CType(inputValues(3), Boolean)
                 Return "0"
             Case 32
                 Return CStr(GetObject(inputValues(2)).IconName())
             Case 33
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
                 Return "0"
             Case 34
                 Return CStr(GetObject(inputValues(2)).AccTooltip())
             Case 35
-                GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                GetObject(inputValues(2)).AccTooltip = inputValues(3)
                 Return "0"
             Case 36
                 Return PutObject(GetObject(inputValues(2)).AccLabelCollection())
             Case 37
                 Return CStr(GetObject(inputValues(2)).AccText())
             Case 38
-                GetObject(inputValues(2)).AccText(inputValues(3))
+                GetObject(inputValues(2)).AccText = inputValues(3)
                 Return "0"
             Case 39
                 Return CStr(GetObject(inputValues(2)).AccTextOnRequest())
             Case 40
-                GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
                 Return "0"
             Case 41
                 Return PutObject(GetObject(inputValues(2)).ParentFrame())
@@ -124,32 +124,32 @@ Partial Module SapGuiSwitch
             Case 44
                 Return CStr(GetObject(inputValues(2)).MaxLength())
             Case 45
-                GetObject(inputValues(2)).MaxLength(CType(inputValues(3), Integer))
+                GetObject(inputValues(2)).MaxLength = CType(inputValues(3), Integer)
                 Return "0"
             Case 46
                 Return CStr(GetObject(inputValues(2)).Numerical())
             Case 47
-                GetObject(inputValues(2)).Numerical(CType(inputValues(3), Boolean))
+                GetObject(inputValues(2)).Numerical = CType(inputValues(3), Boolean)
                 Return "0"
             Case 48
                 Return CStr(GetObject(inputValues(2)).CaretPosition())
             Case 49
-                GetObject(inputValues(2)).CaretPosition(CType(inputValues(3), Integer))
+                GetObject(inputValues(2)).CaretPosition = CType(inputValues(3), Integer)
                 Return "0"
             Case 50
                 Return CStr(GetObject(inputValues(2)).Required())
             Case 51
-                GetObject(inputValues(2)).Required(CType(inputValues(3), Boolean))
+                GetObject(inputValues(2)).Required = CType(inputValues(3), Boolean)
                 Return "0"
             Case 52
                 Return CStr(GetObject(inputValues(2)).Highlighted())
             Case 53
-                GetObject(inputValues(2)).Highlighted(CType(inputValues(3), Boolean))
+                GetObject(inputValues(2)).Highlighted = CType(inputValues(3), Boolean)
                 Return "0"
             Case 54
                 Return CStr(GetObject(inputValues(2)).IsHotspot())
             Case 55
-                GetObject(inputValues(2)).IsHotspot(CType(inputValues(3), Boolean))
+                GetObject(inputValues(2)).IsHotspot = CType(inputValues(3), Boolean)
                 Return "0"
             ' Unknown operation numbers return "0", the same text every setter returns, so a
             ' caller cannot tell an unsupported request from a successful write.

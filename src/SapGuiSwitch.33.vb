@@ -40,32 +40,32 @@ Partial Module SapGuiSwitch
             Case 9 'ISapPicture.Name 
                 Return GetObject(inputValues(2)).Name
             Case 10 'ISapPicture.Name 
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 11 'ISapPicture.Type 
                 Return GetObject(inputValues(2)).Type
             Case 12 'ISapPicture.Type 
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 13 'ISapPicture.SubType 
                 Return GetObject(inputValues(2)).SubType
             Case 14 'ISapPicture.SubType 
-                GetObject(inputValues(2)).SubType(inputValues(3))
+                GetObject(inputValues(2)).SubType = inputValues(3)
                 Return "0"
             Case 15 'ISapPicture.Id 
                 Return GetObject(inputValues(2)).Id
             Case 16 'ISapPicture.Id 
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 17 'ISapPicture.Text 
                 Return GetObject(inputValues(2)).Text
             Case 18 'ISapPicture.Text 
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 19 'ISapPicture.Tooltip 
                 Return GetObject(inputValues(2)).Tooltip
             Case 20 'ISapPicture.Tooltip 
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
             Case 21 'ISapPicture.Changeable 
                 ' The String return type turns a Boolean into "True" or "False".
@@ -73,27 +73,27 @@ Partial Module SapGuiSwitch
             Case 22 'ISapPicture.Changeable 
                 ' CBool accepts "True" and "False" as well as numeric text, so "0" gives False and
                 ' "5" gives True. Any other text throws.
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
             Case 23 'ISapPicture.DisplayMode 
                 Return GetObject(inputValues(2)).DisplayMode
             Case 24 'ISapPicture.DisplayMode 
-                GetObject(inputValues(2)).DisplayMode(inputValues(3))
+                GetObject(inputValues(2)).DisplayMode = inputValues(3)
                 Return "0"
             Case 25 'ISapPicture.Icon 
                 Return GetObject(inputValues(2)).Icon
             Case 26 'ISapPicture.Icon 
-                GetObject(inputValues(2)).Icon(inputValues(3))
+                GetObject(inputValues(2)).Icon = inputValues(3)
                 Return "0"
             Case 27 'ISapPicture.Url 
                 Return GetObject(inputValues(2)).Url
             Case 28 'ISapPicture.Url 
-                GetObject(inputValues(2)).Url(inputValues(3))
+                GetObject(inputValues(2)).Url = inputValues(3)
                 Return "0"
             Case 29 'ISapPicture.AltText 
                 Return GetObject(inputValues(2)).AltText
             Case 30 'ISapPicture.AltText 
-                GetObject(inputValues(2)).AltText(inputValues(3))
+                GetObject(inputValues(2)).AltText = inputValues(3)
                 Return "0"
             ' An unknown command number does nothing and returns "0", the same text as a completed
             ' action.
@@ -130,12 +130,12 @@ Partial Module SapGuiSwitch
             Case 6 'ISapRadioButton.Name 
                 Return GetObject(inputValues(2)).Name
             Case 7 'ISapRadioButton.Name 
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 8 'ISapRadioButton.Type 
                 Return GetObject(inputValues(2)).Type
             Case 9 'ISapRadioButton.Type 
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 10 'ISapRadioButton.TypeAsNumber 
                 ' A numeric property read such as 42 comes back as the text "42".
@@ -143,88 +143,88 @@ Partial Module SapGuiSwitch
             Case 11 'ISapRadioButton.TypeAsNumber 
                 ' Width, Height, ScreenLeft, ScreenTop and TypeAsNumber setters convert their
                 ' argument with CInt. ContainerType, Changeable, Modified and Selected use CBool.
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
             Case 12 'ISapRadioButton.ContainerType 
                 Return GetObject(inputValues(2)).ContainerType
             Case 13 'ISapRadioButton.ContainerType 
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
             Case 14 'ISapRadioButton.Id 
                 Return GetObject(inputValues(2)).Id
             Case 15 'ISapRadioButton.Id 
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 16 'ISapRadioButton.Parent 
                 Return PutObject(GetObject(inputValues(2)).Parent)
             Case 17 'ISapRadioButton.Text 
                 Return GetObject(inputValues(2)).Text
             Case 18 'ISapRadioButton.Text 
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 19 'ISapRadioButton.Width 
                 Return GetObject(inputValues(2)).Width
             Case 20 'ISapRadioButton.Width 
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
                 Return "0"
             Case 21 'ISapRadioButton.Height 
                 Return GetObject(inputValues(2)).Height
             Case 22 'ISapRadioButton.Height 
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
                 Return "0"
             Case 23 'ISapRadioButton.ScreenLeft 
                 Return GetObject(inputValues(2)).ScreenLeft
             Case 24 'ISapRadioButton.ScreenLeft 
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 Return "0"
             Case 25 'ISapRadioButton.ScreenTop 
                 Return GetObject(inputValues(2)).ScreenTop
             Case 26 'ISapRadioButton.ScreenTop 
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 Return "0"
             Case 27 'ISapRadioButton.Tooltip 
                 Return GetObject(inputValues(2)).Tooltip
             Case 28 'ISapRadioButton.Tooltip 
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
             Case 29 'ISapRadioButton.Changeable 
                 Return GetObject(inputValues(2)).Changeable
             Case 30 'ISapRadioButton.Changeable 
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
             Case 31 'ISapRadioButton.Modified 
                 Return GetObject(inputValues(2)).Modified
             Case 32 'ISapRadioButton.Modified 
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
                 Return "0"
             Case 33 'ISapRadioButton.IconName 
                 Return GetObject(inputValues(2)).IconName
             Case 34 'ISapRadioButton.IconName 
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
                 Return "0"
             Case 35 'ISapRadioButton.AccTooltip 
                 Return GetObject(inputValues(2)).AccTooltip
             Case 36 'ISapRadioButton.AccTooltip 
-                GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                GetObject(inputValues(2)).AccTooltip = inputValues(3)
                 Return "0"
             Case 37 'ISapRadioButton.AccLabelCollection 
                 Return PutObject(GetObject(inputValues(2)).AccLabelCollection)
             Case 38 'ISapRadioButton.AccText 
                 Return GetObject(inputValues(2)).AccText
             Case 39 'ISapRadioButton.AccText 
-                GetObject(inputValues(2)).AccText(inputValues(3))
+                GetObject(inputValues(2)).AccText = inputValues(3)
                 Return "0"
             Case 40 'ISapRadioButton.AccTextOnRequest 
                 Return GetObject(inputValues(2)).AccTextOnRequest
             Case 41 'ISapRadioButton.AccTextOnRequest 
-                GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
                 Return "0"
             Case 42 'ISapRadioButton.ParentFrame 
                 Return PutObject(GetObject(inputValues(2)).ParentFrame)
             Case 43 'ISapRadioButton.Selected 
                 Return GetObject(inputValues(2)).Selected
             Case 44 'ISapRadioButton.Selected 
-                GetObject(inputValues(2)).Selected(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Selected = CBool(inputValues(3))
                 Return "0"
             ' An unknown command number does nothing and returns "0", the same text as a completed
             ' action.

@@ -45,35 +45,35 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Name()
 
             Case 11 'Name set
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
 
             Case 12 'Type get
                 Return GetObject(inputValues(2)).Type()
 
             Case 13 'Type set
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
 
             Case 14 'TypeAsNumber get
                 Return GetObject(inputValues(2)).TypeAsNumber()
 
             Case 15 'TypeAsNumber set
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
 
             Case 16 'ContainerType get
                 Return GetObject(inputValues(2)).ContainerType()
 
             Case 17 'ContainerType set
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
 
             Case 18 'Id get
                 Return GetObject(inputValues(2)).Id()
 
             Case 19 'Id set
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
 
             Case 20 'Parent get
@@ -85,42 +85,42 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Text()
 
             Case 22 'Text set
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
 
             Case 23 'Width get
                 Return GetObject(inputValues(2)).Width()
 
             Case 24 'Width set
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
                 Return "0"
 
             Case 25 'Height get
                 Return GetObject(inputValues(2)).Height()
 
             Case 26 'Height set
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
                 Return "0"
 
             Case 27 'ScreenLeft get
                 Return GetObject(inputValues(2)).ScreenLeft()
 
             Case 28 'ScreenLeft set
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 Return "0"
 
             Case 29 'ScreenTop get
                 Return GetObject(inputValues(2)).ScreenTop()
 
             Case 30 'ScreenTop set
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 Return "0"
 
             Case 31 'Tooltip get
                 Return GetObject(inputValues(2)).Tooltip()
 
             Case 32 'Tooltip set
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
 
             Case 33 'Changeable get
@@ -131,28 +131,28 @@ Partial Module SapGuiSwitch
             Case 34 'Changeable set
                 ' CBool takes "True" or "False" in any letter case, and also numeric text where
                 ' any non-zero number means True. For example, "0" gives False and "2" gives True.
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
 
             Case 35 'Modified get
                 Return GetObject(inputValues(2)).Modified()
 
             Case 36 'Modified set
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
                 Return "0"
 
             Case 37 'IconName get
                 Return GetObject(inputValues(2)).IconName()
 
             Case 38 'IconName set
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
                 Return "0"
 
             Case 39 'AccTooltip get
                 Return GetObject(inputValues(2)).AccTooltip()
 
             Case 40 'AccTooltip set
-                GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                GetObject(inputValues(2)).AccTooltip = inputValues(3)
                 Return "0"
 
             Case 41 'AccLabelCollection get
@@ -162,14 +162,14 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).AccText()
 
             Case 43 'AccText set
-                GetObject(inputValues(2)).AccText(inputValues(3))
+                GetObject(inputValues(2)).AccText = inputValues(3)
                 Return "0"
 
             Case 44 'AccTextOnRequest get
                 Return GetObject(inputValues(2)).AccTextOnRequest()
 
             Case 45 'AccTextOnRequest set
-                GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
                 Return "0"
 
             Case 46 'ParentFrame get
@@ -243,7 +243,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Text()
 
             Case 14 'Text set
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
 
             Case 15 'Tooltip get

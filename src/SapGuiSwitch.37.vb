@@ -52,27 +52,27 @@ Partial Module SapGuiSwitch
                 ' Boolean values come back as "True" or "False".
                 Return GetObject(inputValues(2)).Name
             Case 15
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 16
                 Return GetObject(inputValues(2)).Type
             Case 17
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 18
                 Return GetObject(inputValues(2)).TypeAsNumber
             Case 19
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
             Case 20
                 Return GetObject(inputValues(2)).ContainerType
             Case 21
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
             Case 22
                 Return GetObject(inputValues(2)).Id
             Case 23
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 24
                 Return PutObject(GetObject(inputValues(2)).Parent)
@@ -87,42 +87,42 @@ Partial Module SapGuiSwitch
             Case 29
                 ' CBool accepts "True", "False" or numeric text, where any nonzero number is True.
                 ' Other text throws InvalidCastException.
-                GetObject(inputValues(2)).Record(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Record = CBool(inputValues(3))
                 Return "0"
             Case 30
                 Return GetObject(inputValues(2)).TestToolMode
             Case 31
-                GetObject(inputValues(2)).TestToolMode(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TestToolMode = CInt(inputValues(3))
                 Return "0"
             Case 32
                 Return GetObject(inputValues(2)).RecordFile
             Case 33
-                GetObject(inputValues(2)).RecordFile(inputValues(3))
+                GetObject(inputValues(2)).RecordFile = inputValues(3)
                 Return "0"
             Case 34
                 Return GetObject(inputValues(2)).Busy
             Case 35
-                GetObject(inputValues(2)).Busy(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Busy = CBool(inputValues(3))
                 Return "0"
             Case 36
                 Return GetObject(inputValues(2)).IsActive
             Case 37
-                GetObject(inputValues(2)).IsActive(CBool(inputValues(3)))
+                GetObject(inputValues(2)).IsActive = CBool(inputValues(3))
                 Return "0"
             Case 38
                 Return GetObject(inputValues(2)).PassportTransactionId
             Case 39
-                GetObject(inputValues(2)).PassportTransactionId(inputValues(3))
+                GetObject(inputValues(2)).PassportTransactionId = inputValues(3)
                 Return "0"
             Case 40
                 Return GetObject(inputValues(2)).PassportPreSystemId
             Case 41
-                GetObject(inputValues(2)).PassportPreSystemId(inputValues(3))
+                GetObject(inputValues(2)).PassportPreSystemId = inputValues(3)
                 Return "0"
             Case 42
                 Return GetObject(inputValues(2)).PassportSystemId
             Case 43
-                GetObject(inputValues(2)).PassportSystemId(inputValues(3))
+                GetObject(inputValues(2)).PassportSystemId = inputValues(3)
                 Return "0"
             ' Unknown action codes also return "0", the same reply as a successful setter or void
             ' call.

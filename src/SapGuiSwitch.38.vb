@@ -78,35 +78,35 @@ Partial Module SapGuiSwitch
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Name)
 
             Case 15 ' [set]Name(StInput)  
-                SapGuiController.GetObject(inputValues(2)).Name(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
 
             Case 16 ' [get]Type  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Type)
 
             Case 17 ' [set]Type(StInput)  
-                SapGuiController.GetObject(inputValues(2)).Type(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
 
             Case 18 ' [get]TypeAsNumber  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).TypeAsNumber)
 
             Case 19 ' [set]TypeAsNumber(NumInput)  
-                SapGuiController.GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                SapGuiController.GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
 
             Case 20 ' [get]ContainerType  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).ContainerType)
 
             Case 21 ' [set]ContainerType(Status)  
-                SapGuiController.GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                SapGuiController.GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
 
             Case 22 ' [get]Id  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Id)
 
             Case 23 ' [set]Id(Name)  
-                SapGuiController.GetObject(inputValues(2)).Id(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
 
             Case 24 ' [get]Parent  
@@ -117,7 +117,7 @@ Partial Module SapGuiSwitch
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Text)
 
             Case 26 ' [set]Text(""))  
-                SapGuiController.GetObject(inputValues(2)).Text(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
 
             Case 27 ' [get]Width  
@@ -126,63 +126,63 @@ Partial Module SapGuiSwitch
             Case 28 ' [set]Width(Pixel)  
                 ' CInt throws OverflowException outside the Int32 range, and it rounds fractional
                 ' pixel text, so "10.5" sets 10.
-                SapGuiController.GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                SapGuiController.GetObject(inputValues(2)).Width = CInt(inputValues(3))
                 Return "0"
 
             Case 29 ' [get]Height  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Height)
 
             Case 30 ' [set]Height(Pixel)  
-                SapGuiController.GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                SapGuiController.GetObject(inputValues(2)).Height = CInt(inputValues(3))
                 Return "0"
 
             Case 31 ' [get]ScreenLeft  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).ScreenLeft)
 
             Case 32 ' [set]ScreenLeft(Pixel)  
-                SapGuiController.GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                SapGuiController.GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 Return "0"
 
             Case 33 ' [get]ScreenTop  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).ScreenTop)
 
             Case 34 ' [set]ScreenTop(Pixel)  
-                SapGuiController.GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                SapGuiController.GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 Return "0"
 
             Case 35 ' [get]Tooltip  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Tooltip)
 
             Case 36 ' [set]Tooltip(""))  
-                SapGuiController.GetObject(inputValues(2)).Tooltip(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
 
             Case 37 ' [get]Changeable  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Changeable)
 
             Case 38 ' [set]Changeable(Status)  
-                SapGuiController.GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                SapGuiController.GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
 
             Case 39 ' [get]Modified  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Modified)
 
             Case 40 ' [set]Modified(Status)  
-                SapGuiController.GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                SapGuiController.GetObject(inputValues(2)).Modified = CBool(inputValues(3))
                 Return "0"
 
             Case 41 ' [get]ICONName  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).IconName)
 
             Case 42 ' [set]ICONName(Name)  
-                SapGuiController.GetObject(inputValues(2)).IconName(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).IconName = inputValues(3)
                 Return "0"
 
             Case 43 ' [get]AccTooltip  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).AccTooltip)
 
             Case 44 ' [set]AccTooltip("")  
-                SapGuiController.GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).AccTooltip = inputValues(3)
                 Return "0"
 
             Case 45 ' [get]AccLabelCollection  
@@ -193,14 +193,14 @@ Partial Module SapGuiSwitch
                 Return CStr(SapGuiController.GetObject(inputValues(2)).AccText)
 
             Case 47 ' [set]AccText ("")  
-                SapGuiController.GetObject(inputValues(2)).AccText(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).AccText = inputValues(3)
                 Return "0"
 
             Case 48 ' [get]AccTextOnRequest  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).AccTextOnRequest)
 
             Case 49 ' [set]AccTextOnRequest()  
-                SapGuiController.GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
                 Return "0"
 
             Case 50 ' [get]ParentFrame  
@@ -215,7 +215,7 @@ Partial Module SapGuiSwitch
                 Return CStr(SapGuiController.GetObject(inputValues(2)).SubType)
 
             Case 53 ' [set]SubType(StInput)  
-                SapGuiController.GetObject(inputValues(2)).SubType(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).SubType = inputValues(3)
                 Return "0"
 
             Case 54 ' [get]CurrentContextMenu  
@@ -226,7 +226,7 @@ Partial Module SapGuiSwitch
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Handle)
 
             Case 56 ' [set]Handle(NumInput)  
-                SapGuiController.GetObject(inputValues(2)).Handle(CInt(inputValues(3)))
+                SapGuiController.GetObject(inputValues(2)).Handle = CInt(inputValues(3))
                 Return "0"
 
         End Select

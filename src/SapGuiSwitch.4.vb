@@ -65,7 +65,7 @@ Partial Module SapGuiSwitch
                 Return obj.Text
             Case 14
                 obj = GetObject(inputValues(2))
-                obj.Text(inputValues(3))
+                obj.Text = inputValues(3)
                 Return "0"
             Case 15
                 obj = GetObject(inputValues(2))
@@ -82,7 +82,7 @@ Partial Module SapGuiSwitch
                 obj = GetObject(inputValues(2))
                 ' Rows are always converted to Integer, while columns are passed as the raw text.
                 ' For example, a row of "3" becomes 3, but a column argument stays a string.
-                obj.CurrentCellRow(CInt(inputValues(3)))
+                obj.CurrentCellRow = CInt(inputValues(3))
                 Return "0"
             Case 19
                 obj = GetObject(inputValues(2))
@@ -91,7 +91,7 @@ Partial Module SapGuiSwitch
                 obj = GetObject(inputValues(2))
                 ' Column argument is passed through unconverted, unlike the row setter in the
                 ' previous command.
-                obj.CurrentCellColumn(inputValues(3))
+                obj.CurrentCellColumn = inputValues(3)
                 Return "0"
             Case 21
                 obj = GetObject(inputValues(2))
@@ -100,7 +100,7 @@ Partial Module SapGuiSwitch
                 obj = GetObject(inputValues(2))
                 ' The plain and byRef setters both run the argument through ValueOf, whereas
                 ' SelectedRows takes the raw string.
-                obj.SelectedColumns(ValueOf(inputValues(3)))
+                obj.SelectedColumns = ValueOf(inputValues(3))
                 Return "0"
             Case 23
                 obj = GetObject(inputValues(2))
@@ -111,7 +111,7 @@ Partial Module SapGuiSwitch
                 Return obj.SelectedRows
             Case 25
                 obj = GetObject(inputValues(2))
-                obj.SelectedRows(inputValues(3))
+                obj.SelectedRows = inputValues(3)
                 Return "0"
             Case 26
                 obj = GetObject(inputValues(2))
@@ -122,7 +122,7 @@ Partial Module SapGuiSwitch
                 Return obj.FirstVisibleRow
             Case 28
                 obj = GetObject(inputValues(2))
-                obj.FirstVisibleRow(CInt(inputValues(3)))
+                obj.FirstVisibleRow = CInt(inputValues(3))
                 Return "0"
             Case 29
                 obj = GetObject(inputValues(2))
@@ -197,7 +197,7 @@ Partial Module SapGuiSwitch
                 Return PutObject(obj.ColumnOrder)
             Case 46
                 obj = GetObject(inputValues(2))
-                obj.ColumnOrder(ValueOf(inputValues(3)))
+                obj.ColumnOrder = ValueOf(inputValues(3))
                 Return "0"
             Case 47
                 obj = GetObject(inputValues(2))
@@ -212,14 +212,14 @@ Partial Module SapGuiSwitch
                 Return obj.FirstVisibleColumn
             Case 50
                 obj = GetObject(inputValues(2))
-                obj.FirstVisibleColumn(inputValues(3))
+                obj.FirstVisibleColumn = inputValues(3)
                 Return "0"
             Case 51
                 obj = GetObject(inputValues(2))
                 Return PutObject(obj.SelectedCells)
             Case 52
                 obj = GetObject(inputValues(2))
-                obj.SelectedCells(ValueOf(inputValues(3)))
+                obj.SelectedCells = ValueOf(inputValues(3))
                 Return "0"
             Case 53
                 obj = GetObject(inputValues(2))

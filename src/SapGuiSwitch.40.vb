@@ -47,7 +47,7 @@ Partial Module SapGuiSwitch
             Case 14 'Text
                 ' A write passes the new value from field 3 and answers "0", because there is no
                 ' result to report.
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 15 'Tooltip
                 Return CStr(GetObject(inputValues(2)).Tooltip)
@@ -86,117 +86,117 @@ Partial Module SapGuiSwitch
             Case 7 'Name
                 Return CStr(GetObject(inputValues(2)).Name)
             Case 8 'Name
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 9 'Type
                 Return CStr(GetObject(inputValues(2)).Type)
             Case 10 'Type
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 11 'TypeAsNumber
                 Return CStr(GetObject(inputValues(2)).TypeAsNumber)
             Case 12 'TypeAsNumber
                 ' CInt rounds a fractional value to the nearest even integer, so "2.5" becomes 2.
                 ' Text that is not numeric throws.
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
             Case 13 'ContainerType
                 Return CStr(GetObject(inputValues(2)).ContainerType)
             Case 14 'ContainerType
                 ' CBool accepts "True" or "False", or a number where any nonzero value is True.
                 ' Any other text throws.
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
             Case 15 'Id
                 Return CStr(GetObject(inputValues(2)).Id)
             Case 16 'Id
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 17 'Parent
                 Return PutObject(GetObject(inputValues(2)).Parent)
             Case 18 'Text
                 Return CStr(GetObject(inputValues(2)).Text)
             Case 19 'Text
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 20 'Width
                 Return CStr(GetObject(inputValues(2)).Width)
             Case 21 'Width
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
                 Return "0"
             Case 22 'Height
                 Return CStr(GetObject(inputValues(2)).Height)
             Case 23 'Height
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
                 Return "0"
             Case 24 'ScreenLeft
                 Return CStr(GetObject(inputValues(2)).ScreenLeft)
             Case 25 'ScreenLeft
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 Return "0"
             Case 26 'ScreenTop
                 Return CStr(GetObject(inputValues(2)).ScreenTop)
             Case 27 'ScreenTop
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 Return "0"
             Case 28 'Tooltip
                 Return CStr(GetObject(inputValues(2)).Tooltip)
             Case 29 'Tooltip
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
             Case 30 'Changeable
                 Return CStr(GetObject(inputValues(2)).Changeable)
             Case 31 'Changeable
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
             Case 32 'Modified
                 Return CStr(GetObject(inputValues(2)).Modified)
             Case 33 'Modified
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
                 Return "0"
             Case 34 'IconName
                 Return CStr(GetObject(inputValues(2)).IconName)
             Case 35 'IconName
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
                 Return "0"
             Case 36 'AccTooltip
                 Return CStr(GetObject(inputValues(2)).AccTooltip)
             Case 37 'AccTooltip
-                GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                GetObject(inputValues(2)).AccTooltip = inputValues(3)
                 Return "0"
             Case 38 'AccLabelCollection
                 Return PutObject(GetObject(inputValues(2)).AccLabelCollection)
             Case 39 'AccText
                 Return CStr(GetObject(inputValues(2)).AccText)
             Case 40 'AccText
-                GetObject(inputValues(2)).AccText(inputValues(3))
+                GetObject(inputValues(2)).AccText = inputValues(3)
                 Return "0"
             Case 41 'AccTextOnRequest
                 Return CStr(GetObject(inputValues(2)).AccTextOnRequest)
             Case 42 'AccTextOnRequest
-                GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
                 Return "0"
             Case 43 'ParentFrame
                 Return PutObject(GetObject(inputValues(2)).ParentFrame)
             Case 44 'MessageType
                 Return CStr(GetObject(inputValues(2)).MessageType)
             Case 45 'MessageType
-                GetObject(inputValues(2)).MessageType(inputValues(3))
+                GetObject(inputValues(2)).MessageType = inputValues(3)
                 Return "0"
             Case 46 'MessageId
                 Return CStr(GetObject(inputValues(2)).MessageId)
             Case 47 'MessageId
-                GetObject(inputValues(2)).MessageId(inputValues(3))
+                GetObject(inputValues(2)).MessageId = inputValues(3)
                 Return "0"
             Case 48 'MessageNumber
                 Return CStr(GetObject(inputValues(2)).MessageNumber)
             Case 49 'MessageNumber
-                GetObject(inputValues(2)).MessageNumber(inputValues(3))
+                GetObject(inputValues(2)).MessageNumber = inputValues(3)
                 Return "0"
             Case 50 'MessageAsPopup
                 Return CStr(GetObject(inputValues(2)).MessageAsPopup)
             Case 51 'MessageAsPopup
-                GetObject(inputValues(2)).MessageAsPopup(CBool(inputValues(3)))
+                GetObject(inputValues(2)).MessageAsPopup = CBool(inputValues(3))
                 Return "0"
         End Select
         Return "0"

@@ -46,35 +46,35 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Name()
             Case 12
                 ' ISapTabbedPane.Name
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 13
                 ' ISapTabbedPane.Type
                 Return GetObject(inputValues(2)).Type()
             Case 14
                 ' ISapTabbedPane.Type
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 15
                 ' ISapTabbedPane.TypeAsNumber
                 Return GetObject(inputValues(2)).TypeAsNumber()
             Case 16
                 ' ISapTabbedPane.TypeAsNumber
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
             Case 17
                 ' ISapTabbedPane.ContainerType
                 Return GetObject(inputValues(2)).ContainerType()
             Case 18
                 ' ISapTabbedPane.ContainerType
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
             Case 19
                 ' ISapTabbedPane.Id
                 Return GetObject(inputValues(2)).Id()
             Case 20
                 ' ISapTabbedPane.Id
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 21
                 ' ISapTabbedPane.Parent
@@ -84,70 +84,70 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Text()
             Case 23
                 ' ISapTabbedPane.Text
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 24
                 ' ISapTabbedPane.Width
                 Return GetObject(inputValues(2)).Width()
             Case 25
                 ' ISapTabbedPane.Width
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
                 Return "0"
             Case 26
                 ' ISapTabbedPane.Height
                 Return GetObject(inputValues(2)).Height()
             Case 27
                 ' ISapTabbedPane.Height
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
                 Return "0"
             Case 28
                 ' ISapTabbedPane.ScreenLeft
                 Return GetObject(inputValues(2)).ScreenLeft()
             Case 29
                 ' ISapTabbedPane.ScreenLeft
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 Return "0"
             Case 30
                 ' ISapTabbedPane.ScreenTop
                 Return GetObject(inputValues(2)).ScreenTop()
             Case 31
                 ' ISapTabbedPane.ScreenTop
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 Return "0"
             Case 32
                 ' ISapTabbedPane.Tooltip
                 Return GetObject(inputValues(2)).Tooltip()
             Case 33
                 ' ISapTabbedPane.Tooltip
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
             Case 34
                 ' ISapTabbedPane.Changeable
                 Return GetObject(inputValues(2)).Changeable()
             Case 35
                 ' ISapTabbedPane.Changeable
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
             Case 36
                 ' ISapTabbedPane.Modified
                 Return GetObject(inputValues(2)).Modified()
             Case 37
                 ' ISapTabbedPane.Modified
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
                 Return "0"
             Case 38
                 ' ISapTabbedPane.IconName
                 Return GetObject(inputValues(2)).IconName()
             Case 39
                 ' ISapTabbedPane.IconName
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
                 Return "0"
             Case 40
                 ' ISapTabbedPane.AccTooltip
                 Return GetObject(inputValues(2)).AccTooltip()
             Case 41
                 ' ISapTabbedPane.AccTooltip
-                GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                GetObject(inputValues(2)).AccTooltip = inputValues(3)
                 Return "0"
             Case 42
                 ' ISapTabbedPane.AccLabelCollection
@@ -157,14 +157,14 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).AccText()
             Case 44
                 ' ISapTabbedPane.AccText
-                GetObject(inputValues(2)).AccText(inputValues(3))
+                GetObject(inputValues(2)).AccText = inputValues(3)
                 Return "0"
             Case 45
                 ' ISapTabbedPane.AccTextOnRequest
                 Return GetObject(inputValues(2)).AccTextOnRequest()
             Case 46
                 ' ISapTabbedPane.AccTextOnRequest
-                GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
                 Return "0"
             Case 47
                 ' ISapTabbedPane.ParentFrame

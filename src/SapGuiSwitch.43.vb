@@ -54,19 +54,19 @@ Partial Module SapGuiSwitch
             Case 15 'Name - Getter
                 Return GetObject(inputValues(2)).Name 'Returns String
             Case 16 'Name - Setter
-                GetObject(inputValues(2)).Name(inputValues(3)) ' Returns Void
+                GetObject(inputValues(2)).Name = inputValues(3) ' Returns Void
                 Return "0"
             Case 17 'Type - Getter
                 Return GetObject(inputValues(2)).Type 'Returns String
             Case 18 'Type - Setter
-                GetObject(inputValues(2)).Type(inputValues(3)) ' Returns Void
+                GetObject(inputValues(2)).Type = inputValues(3) ' Returns Void
                 Return "0"
             Case 19 'TypeAsNumber - Getter
                 ' The Int32 result is converted to its decimal string, so 42 comes back as "42".
                 Return GetObject(inputValues(2)).TypeAsNumber 'Returns Int32
             Case 20 'TypeAsNumber - Setter
                 ' CInt rounds halves to the even number, so "2.5" becomes 2 and "3.5" becomes 4.
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3))) 'Returns Void
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3)) 'Returns Void
                 Return "0"
             Case 21 'ContainerType - Getter
                 ' A Boolean result converts to "True" or "False", not "1" or "0".
@@ -74,76 +74,76 @@ Partial Module SapGuiSwitch
             Case 22 'ContainerType - Setter
                 ' CBool accepts "True" or "False" in any case, and also numeric strings. "0"
                 ' becomes False and any other number becomes True.
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3))) ' Returns Void
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3)) ' Returns Void
                 Return "0"
             Case 23 'Id - Getter
                 Return GetObject(inputValues(2)).Id 'Returns String
             Case 24 'Id - Setter
-                GetObject(inputValues(2)).Id(inputValues(3)) ' Returns Void
+                GetObject(inputValues(2)).Id = inputValues(3) ' Returns Void
                 Return "0"
             Case 25 'Parent
                 Return PutObject(GetObject(inputValues(2)).Parent) 'Returns GuiComponent
             Case 26 'Text - Getter
                 Return GetObject(inputValues(2)).Text 'Returns String
             Case 27 'Text - Setter
-                GetObject(inputValues(2)).Text(inputValues(3)) ' Returns Void
+                GetObject(inputValues(2)).Text = inputValues(3) ' Returns Void
                 Return "0"
             Case 28 'Width - Getter
                 Return GetObject(inputValues(2)).Width 'Returns Int32
             Case 29 'Width - Setter
-                GetObject(inputValues(2)).Width(CInt(inputValues(3))) 'Returns Void
+                GetObject(inputValues(2)).Width = CInt(inputValues(3)) 'Returns Void
                 Return "0"
             Case 30 'Height - Getter
                 Return GetObject(inputValues(2)).Height 'Returns Int32
             Case 31 'Height - Setter
-                GetObject(inputValues(2)).Height(CInt(inputValues(3))) 'Returns Void
+                GetObject(inputValues(2)).Height = CInt(inputValues(3)) 'Returns Void
                 Return "0"
             Case 32 'ScreenLeft - Getter
                 Return GetObject(inputValues(2)).ScreenLeft 'Returns Int32
             Case 33 'ScreenLeft - Setter
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3))) 'Returns Void
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3)) 'Returns Void
                 Return "0"
             Case 34 'ScreenTop - Getter
                 Return GetObject(inputValues(2)).ScreenTop 'Returns Int32
             Case 35 'ScreenTop - Setter
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3))) 'Returns Void
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3)) 'Returns Void
                 Return "0"
             Case 36 'Tooltip - Getter
                 Return GetObject(inputValues(2)).Tooltip 'Returns String
             Case 37 'Tooltip - Setter
-                GetObject(inputValues(2)).Tooltip(inputValues(3)) ' Returns Void
+                GetObject(inputValues(2)).Tooltip = inputValues(3) ' Returns Void
                 Return "0"
             Case 38 'Changeable - Getter
                 Return GetObject(inputValues(2)).Changeable 'Returns Boolean
             Case 39 'Changeable - Setter
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3))) ' Returns Void
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3)) ' Returns Void
                 Return "0"
             Case 40 'Modified - Getter
                 Return GetObject(inputValues(2)).Modified 'Returns Boolean
             Case 41 'Modified - Setter
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3))) ' Returns Void
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3)) ' Returns Void
                 Return "0"
             Case 42 'IconName - Getter
                 Return GetObject(inputValues(2)).IconName 'Returns String
             Case 43 'IconName - Setter
-                GetObject(inputValues(2)).IconName(inputValues(3)) ' Returns Void
+                GetObject(inputValues(2)).IconName = inputValues(3) ' Returns Void
                 Return "0"
             Case 44 'AccTooltip - Getter
                 Return GetObject(inputValues(2)).AccTooltip 'Returns String
             Case 45 'AccTooltip - Setter
-                GetObject(inputValues(2)).AccTooltip(inputValues(3)) ' Returns Void
+                GetObject(inputValues(2)).AccTooltip = inputValues(3) ' Returns Void
                 Return "0"
             Case 46 'AccLabelCollection
                 Return PutObject(GetObject(inputValues(2)).AccLabelCollection) 'Returns GuiComponentCollection
             Case 47 'AccText - Getter
                 Return GetObject(inputValues(2)).AccText 'Returns String
             Case 48 'AccText - Setter
-                GetObject(inputValues(2)).AccText(inputValues(3)) ' Returns Void
+                GetObject(inputValues(2)).AccText = inputValues(3) ' Returns Void
                 Return "0"
             Case 49 'AccTextOnRequest - Getter
                 Return GetObject(inputValues(2)).AccTextOnRequest 'Returns String
             Case 50 'AccTextOnRequest - Setter
-                GetObject(inputValues(2)).AccTextOnRequest(inputValues(3)) ' Returns Void
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3) ' Returns Void
                 Return "0"
             Case 51 'ParentFrame
                 Return PutObject(GetObject(inputValues(2)).ParentFrame) 'Returns GuiComponent
@@ -152,14 +152,14 @@ Partial Module SapGuiSwitch
             Case 53 'ColSelectMode - Getter
                 Return GetObject(inputValues(2)).ColSelectMode 'Returns Int32
             Case 54 'ColSelectMode - Setter
-                GetObject(inputValues(2)).ColSelectMode(CInt(inputValues(3))) 'Returns Void
+                GetObject(inputValues(2)).ColSelectMode = CInt(inputValues(3)) 'Returns Void
                 Return "0"
             Case 55 'Columns
                 Return PutObject(GetObject(inputValues(2)).Columns) 'Returns GuiComponentCollection
             Case 56 'RowSelectMode - Getter
                 Return GetObject(inputValues(2)).RowSelectMode 'Returns Int32
             Case 57 'RowSelectMode - Setter
-                GetObject(inputValues(2)).RowSelectMode(CInt(inputValues(3))) 'Returns Void
+                GetObject(inputValues(2)).RowSelectMode = CInt(inputValues(3)) 'Returns Void
                 Return "0"
             Case 58 'Rows
                 Return PutObject(GetObject(inputValues(2)).Rows) 'Returns GuiTableRowCollection
@@ -170,17 +170,17 @@ Partial Module SapGuiSwitch
             Case 61 'TableFieldName - Getter
                 Return GetObject(inputValues(2)).TableFieldName 'Returns String
             Case 62 'TableFieldName - Setter
-                GetObject(inputValues(2)).TableFieldName(inputValues(3)) ' Returns Void
+                GetObject(inputValues(2)).TableFieldName = inputValues(3) ' Returns Void
                 Return "0"
             Case 63 'CurrentCol - Getter
                 Return GetObject(inputValues(2)).CurrentCol 'Returns Int32
             Case 64 'CurrentCol - Setter
-                GetObject(inputValues(2)).CurrentCol(CInt(inputValues(3))) 'Returns Void
+                GetObject(inputValues(2)).CurrentCol = CInt(inputValues(3)) 'Returns Void
                 Return "0"
             Case 65 'CurrentRow - Getter
                 Return GetObject(inputValues(2)).CurrentRow 'Returns Int32
             Case 66 'CurrentRow - Setter
-                GetObject(inputValues(2)).CurrentRow(CInt(inputValues(3))) 'Returns Void
+                GetObject(inputValues(2)).CurrentRow = CInt(inputValues(3)) 'Returns Void
                 Return "0"
             ' An unknown command number also returns "0", so the caller cannot tell it apart from
             ' a successful void command.

@@ -57,7 +57,7 @@ Partial Module SapGuiSwitch
                 'Return Value: GuiCollection
                 'Create command string
                 '   "#NewEnum"  "NewEnum"  "data"  "_[_next_index_]"
-                GetObject(inputValues(2)).NewEnum(ValueOf(inputValues(3)))
+                GetObject(inputValues(2)).NewEnum = ValueOf(inputValues(3))
                 ' Whatever NewEnum returned is dropped, so this reply is "0" in every case. A
                 ' client that needs the collection must send case 3 instead.
                 Return "0"
@@ -84,7 +84,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#Count"  "Count"  "_[count]"
-                GetObject(inputValues(2)).Count(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Count = CInt(inputValues(3))
                 Return "0"
             Case (7)
                 '---------------------- Property ----------------------
@@ -106,7 +106,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#Length"  "Length"  "_[length]"
-                GetObject(inputValues(2)).Length(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Length = CInt(inputValues(3))
                 Return "0"
             Case (9)
                 '---------------------- Property ----------------------
@@ -128,7 +128,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#Type" "Type"  "_[type_as_number]"
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case (11)
                 '---------------------- Property ----------------------
@@ -149,7 +149,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#TypeAsNumber" "TypeAsNumber"  "_[typeAsNumber]"
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
             ' CStr of a Boolean gives "True" or "False", so a client comparing this reply must
             ' expect those words, not "1" or "0".
@@ -174,7 +174,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#Selected"  "Selected"  "_[is_selected]"
-                GetObject(inputValues(2)).Selected(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Selected = CBool(inputValues(3))
                 Return "0"
         End Select
         ' Reached only when the command number matches no case. It returns the same "0" as a
@@ -339,7 +339,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#Name"  "Name"  "_[control_name]"
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case (14)
                 '---------------------- Property ----------------------
@@ -365,7 +365,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#Type"  "Type"  "_[element_type]"
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case (16)
                 '---------------------- Property ----------------------
@@ -384,7 +384,7 @@ Partial Module SapGuiSwitch
                 'Return Value: Property Value
                 '[Setter] Create command string
                 '   "#TypeAsNumber"  "TypeAsNumber"  "_[element_type]"
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
             Case (18)
                 '---------------------- Property ----------------------
@@ -412,7 +412,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#ContainerType"  "ContainerType"  "_[is_container]"
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
             Case (20)
                 '---------------------- Property ----------------------
@@ -466,7 +466,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#Id"  "Id"  "_[control_id]"
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             ' Parent has no setter case, so the getter and setter pairing shifts here. From case
             ' 23 on getters take the odd numbers, and cases 43, 48 and 49 are lone getters as
@@ -508,7 +508,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#Text"  "Text"  "_[text]"
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case (25)
                 '---------------------- Property ----------------------
@@ -535,7 +535,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#Width"  "Width"  "_[width]"
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
                 Return "0"
             Case (27)
                 '---------------------- Property ----------------------
@@ -561,7 +561,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#Height"  "Height"  "_[height]"
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
                 Return "0"
             Case (29)
                 '---------------------- Property ----------------------
@@ -587,7 +587,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#ScreenLeft"  "ScreenLeft"  "_[screen_left]"
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 Return "0"
             Case (31)
                 '---------------------- Property ----------------------
@@ -613,7 +613,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#ScreenTop"  "ScreenTop"  "_[screen_top]"
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 Return "0"
             Case (33)
                 '---------------------- Property ----------------------
@@ -637,7 +637,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#Tooltip"  "Tooltip"  "_[tooltip]"
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
             Case (35)
                 '---------------------- Property ----------------------
@@ -660,7 +660,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#Changeable"  "Changeable"  "_[is_changeable]"
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
             Case (37)
                 '---------------------- Property ----------------------
@@ -680,7 +680,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#Modified"  "Modified"  "_[is_modified]"
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
                 Return "0"
             Case (39)
                 '---------------------- Property ----------------------
@@ -700,7 +700,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#IconName"  "IconName"  "_[icon_name]"
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
                 Return "0"
             Case (41)
                 '---------------------- Property ----------------------
@@ -720,7 +720,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#AccTooltip"  "AccTooltip"  "_[acc_tooltip]"
-                GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                GetObject(inputValues(2)).AccTooltip = inputValues(3)
                 Return "0"
             ' A lone getter; its reply is a handle from PutObject, not the labels as text.
             Case (43)
@@ -750,7 +750,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#AccText"  "AccText"  "_[acc_text]"
-                GetObject(inputValues(2)).AccText(inputValues(3))
+                GetObject(inputValues(2)).AccText = inputValues(3)
                 Return "0"
             Case (46)
                 '---------------------- Property ----------------------
@@ -770,7 +770,7 @@ Partial Module SapGuiSwitch
                 '--------------------------------------------------
                 '[Setter] Create command string
                 '   "#AccTextOnRequest"  "AccTextOnRequest"  "_[acc_text_on_request]"
-                GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
                 Return "0"
             Case (48)
                 '---------------------- Property ----------------------

@@ -77,7 +77,7 @@ Partial Friend Module SapGuiSwitch
                 Return CStr(GetObject(inputValues(2)).Name)
 
             Case 13 'Name_Set 
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
 
                 Return "0"
 
@@ -85,7 +85,7 @@ Partial Friend Module SapGuiSwitch
                 Return CStr(GetObject(inputValues(2)).Type)
 
             Case 15 'Type_Set 
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
 
                 Return "0"
 
@@ -93,7 +93,7 @@ Partial Friend Module SapGuiSwitch
                 Return CStr(GetObject(inputValues(2)).SubType)
 
             Case 17 'SubType_Set 
-                GetObject(inputValues(2)).SubType(inputValues(3))
+                GetObject(inputValues(2)).SubType = inputValues(3)
 
                 Return "0"
 
@@ -101,7 +101,7 @@ Partial Friend Module SapGuiSwitch
                 Return CStr(GetObject(inputValues(2)).Id)
 
             Case 19 'Id_Set 
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
 
                 Return "0"
 
@@ -109,7 +109,7 @@ Partial Friend Module SapGuiSwitch
                 Return CStr(GetObject(inputValues(2)).Text)
 
             Case 21 'Text_Set 
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
 
                 Return "0"
 
@@ -117,7 +117,7 @@ Partial Friend Module SapGuiSwitch
                 Return CStr(GetObject(inputValues(2)).Tooltip)
 
             Case 23 'Tooltip_Set 
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
 
                 Return "0"
 
@@ -126,7 +126,7 @@ Partial Friend Module SapGuiSwitch
                 Return CStr(GetObject(inputValues(2)).Changeable)
 
             Case 25 'Changeable_Set 
-                GetObject(inputValues(2)).Changeable(CType(inputValues(3), Boolean))
+                GetObject(inputValues(2)).Changeable = CType(inputValues(3), Boolean)
 
                 Return "0"
 
@@ -134,7 +134,7 @@ Partial Friend Module SapGuiSwitch
                 Return CStr(GetObject(inputValues(2)).FirstVisibleLine)
 
             Case 27 'FirstVisibleLine_Set 
-                GetObject(inputValues(2)).FirstVisibleLine(CType(inputValues(3), Int32))
+                GetObject(inputValues(2)).FirstVisibleLine = CType(inputValues(3), Int32)
 
                 Return "0"
 
@@ -142,7 +142,7 @@ Partial Friend Module SapGuiSwitch
                 Return CStr(GetObject(inputValues(2)).NumberOfUnprotectedTextParts)
 
             Case 29 'NumberOfUnprotectedTextParts_Set 
-                GetObject(inputValues(2)).NumberOfUnprotectedTextParts(CType(inputValues(3), Int32))
+                GetObject(inputValues(2)).NumberOfUnprotectedTextParts = CType(inputValues(3), Int32)
 
                 Return "0"
 
@@ -150,7 +150,7 @@ Partial Friend Module SapGuiSwitch
                 Return CStr(GetObject(inputValues(2)).SelectionIndexStart)
 
             Case 31 'SelectionIndexStart_Set 
-                GetObject(inputValues(2)).SelectionIndexStart(CType(inputValues(3), Int32))
+                GetObject(inputValues(2)).SelectionIndexStart = CType(inputValues(3), Int32)
 
                 Return "0"
 
@@ -158,7 +158,7 @@ Partial Friend Module SapGuiSwitch
                 Return CStr(GetObject(inputValues(2)).SelectionIndexEnd)
 
             Case 33 'SelectionIndexEnd_Set 
-                GetObject(inputValues(2)).SelectionIndexEnd(CType(inputValues(3), Int32))
+                GetObject(inputValues(2)).SelectionIndexEnd = CType(inputValues(3), Int32)
 
                 Return "0"
 

@@ -44,93 +44,93 @@ Partial Module SapGuiSwitch
             Case iSapTitleBarTargetProperties.Name_Title_2
                 ' Each _Title_2 case writes the property from element 3, and the matching _Title
                 ' case reads it.
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case iSapTitleBarTargetProperties.Type_Title
                 Return GetObject(inputValues(2)).Type
             Case iSapTitleBarTargetProperties.Type_Title_2
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case iSapTitleBarTargetProperties.TypeAsNumber_Title
                 Return GetObject(inputValues(2)).TypeAsNumber
             Case iSapTitleBarTargetProperties.TypeAsNumber_Title_2
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
             Case iSapTitleBarTargetProperties.ContainerType_Title
                 Return GetObject(inputValues(2)).ContainerType
             Case iSapTitleBarTargetProperties.ContainerType_Title_2
                 ' CBool accepts "True" or "False" in any letter case, or a number where any
                 ' nonzero value means True.
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
             Case iSapTitleBarTargetProperties.Id_Title
                 Return GetObject(inputValues(2)).Id
             Case iSapTitleBarTargetProperties.Id_Title_2
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case iSapTitleBarTargetProperties.Parent_Title
                 Return PutObject(GetObject(inputValues(2)).Parent)
             Case iSapTitleBarTargetProperties.Text_Title
                 Return GetObject(inputValues(2)).Text
             Case iSapTitleBarTargetProperties.Text_Title_2
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case iSapTitleBarTargetProperties.Width_Title
                 Return GetObject(inputValues(2)).Width
             Case iSapTitleBarTargetProperties.Width_Title_2
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
                 Return "0"
             Case iSapTitleBarTargetProperties.Height_Title
                 Return GetObject(inputValues(2)).Height
             Case iSapTitleBarTargetProperties.Height_Title_2
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
                 Return "0"
             Case iSapTitleBarTargetProperties.ScreenLeft_Title
                 Return GetObject(inputValues(2)).ScreenLeft
             Case iSapTitleBarTargetProperties.ScreenLeft_Title_2
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 Return "0"
             Case iSapTitleBarTargetProperties.ScreenTop_Title
                 Return GetObject(inputValues(2)).ScreenTop
             Case iSapTitleBarTargetProperties.ScreenTop_Title_2
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 Return "0"
             Case iSapTitleBarTargetProperties.Tooltip_Title
                 Return GetObject(inputValues(2)).Tooltip
             Case iSapTitleBarTargetProperties.Tooltip_Title_2
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
             Case iSapTitleBarTargetProperties.Changeable_Title
                 Return GetObject(inputValues(2)).Changeable
             Case iSapTitleBarTargetProperties.Changeable_Title_2
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
             Case iSapTitleBarTargetProperties.Modified_Title
                 Return GetObject(inputValues(2)).Modified
             Case iSapTitleBarTargetProperties.Modified_Title_2
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
                 Return "0"
             Case iSapTitleBarTargetProperties.IconName_Title
                 Return GetObject(inputValues(2)).IconName
             Case iSapTitleBarTargetProperties.IconName_Title_2
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
                 Return "0"
             Case iSapTitleBarTargetProperties.AccTooltip_Title
                 Return GetObject(inputValues(2)).AccTooltip
             Case iSapTitleBarTargetProperties.AccTooltip_Title_2
-                GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                GetObject(inputValues(2)).AccTooltip = inputValues(3)
                 Return "0"
             Case iSapTitleBarTargetProperties.AccLabelCollection_Title
                 Return PutObject(GetObject(inputValues(2)).AccLabelCollection)
             Case iSapTitleBarTargetProperties.AccText_Title
                 Return GetObject(inputValues(2)).AccText
             Case iSapTitleBarTargetProperties.AccText_Title_2
-                GetObject(inputValues(2)).AccText(inputValues(3))
+                GetObject(inputValues(2)).AccText = inputValues(3)
                 Return "0"
             Case iSapTitleBarTargetProperties.AccTextOnRequest_Title
                 Return GetObject(inputValues(2)).AccTextOnRequest
             Case iSapTitleBarTargetProperties.AccTextOnRequest_Title_2
-                GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
                 Return "0"
             Case iSapTitleBarTargetProperties.ParentFrame_Title
                 Return PutObject(GetObject(inputValues(2)).ParentFrame)

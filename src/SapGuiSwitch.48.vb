@@ -53,42 +53,42 @@ Partial Module SapGuiSwitch
             Case 13
                 Return SapGuiController.GetObject(inputValues(2)).Name
             Case 14
-                SapGuiController.GetObject(inputValues(2)).Name(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 15
                 Return SapGuiController.GetObject(inputValues(2)).Type
             Case 16
-                SapGuiController.GetObject(inputValues(2)).Type(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 17
                 Return SapGuiController.GetObject(inputValues(2)).SubType
             Case 18
-                SapGuiController.GetObject(inputValues(2)).SubType(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).SubType = inputValues(3)
                 Return "0"
             Case 19
                 Return SapGuiController.GetObject(inputValues(2)).Id
             Case 20
-                SapGuiController.GetObject(inputValues(2)).Id(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 21
                 Return SapGuiController.GetObject(inputValues(2)).Text
             Case 22
-                SapGuiController.GetObject(inputValues(2)).Text(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 23
                 Return SapGuiController.GetObject(inputValues(2)).Tooltip
             Case 24
-                SapGuiController.GetObject(inputValues(2)).Tooltip(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
             Case 25
                 Return SapGuiController.GetObject(inputValues(2)).Changeable
             Case 26
-                SapGuiController.GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                SapGuiController.GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
             Case 27
                 Return SapGuiController.GetObject(inputValues(2)).ButtonCount
             Case 28
-                SapGuiController.GetObject(inputValues(2)).ButtonCount(CInt(inputValues(3)))
+                SapGuiController.GetObject(inputValues(2)).ButtonCount = CInt(inputValues(3))
                 Return "0"
             ' Unknown codes answer "0", the same reply as a successful action, so a caller cannot
             ' tell them apart.
@@ -150,7 +150,7 @@ Partial Module SapGuiSwitch
             Case 13
                 Return SapGuiController.GetObject(inputValues(2)).Text
             Case 14
-                SapGuiController.GetObject(inputValues(2)).Text(inputValues(3))
+                SapGuiController.GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 15
                 Return SapGuiController.GetObject(inputValues(2)).Tooltip

@@ -37,93 +37,93 @@ Partial Module SapGuiSwitch
             Case 10
                 Return GetObject(inputValues(2)).Name
             Case 11
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 12
                 Return GetObject(inputValues(2)).Type
             Case 13
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 14
                 Return GetObject(inputValues(2)).TypeAsNumber
             Case 15
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
             Case 16
                 Return GetObject(inputValues(2)).ContainerType
             Case 17
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
             Case 18
                 Return GetObject(inputValues(2)).Id
             Case 19
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 20
                 Return PutObject(GetObject(inputValues(2)).Parent)
             Case 21
                 Return GetObject(inputValues(2)).Text
             Case 22
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 23
                 ' Numeric results become text on return, so a width of 120 is sent as "120".
                 Return GetObject(inputValues(2)).Width
             Case 24
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
                 Return "0"
             Case 25
                 Return GetObject(inputValues(2)).Height
             Case 26
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
                 Return "0"
             Case 27
                 Return GetObject(inputValues(2)).ScreenLeft
             Case 28
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 Return "0"
             Case 29
                 Return GetObject(inputValues(2)).ScreenTop
             Case 30
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 Return "0"
             Case 31
                 Return GetObject(inputValues(2)).Tooltip
             Case 32
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
             Case 33
                 ' Boolean results become "True" or "False" on return.
                 Return GetObject(inputValues(2)).Changeable
             Case 34
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
             Case 35
                 Return GetObject(inputValues(2)).Modified
             Case 36
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
                 Return "0"
             Case 37
                 Return GetObject(inputValues(2)).IconName
             Case 38
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
                 Return "0"
             Case 39
                 Return GetObject(inputValues(2)).AccTooltip
             Case 40
-                GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                GetObject(inputValues(2)).AccTooltip = inputValues(3)
                 Return "0"
             Case 41
                 Return PutObject(GetObject(inputValues(2)).AccLabelCollection)
             Case 42
                 Return GetObject(inputValues(2)).AccText
             Case 43
-                GetObject(inputValues(2)).AccText(inputValues(3))
+                GetObject(inputValues(2)).AccText = inputValues(3)
                 Return "0"
             Case 44
                 Return GetObject(inputValues(2)).AccTextOnRequest
             Case 45
-                GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
                 Return "0"
             Case 46
                 Return PutObject(GetObject(inputValues(2)).ParentFrame)

@@ -49,7 +49,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Name
 
             Case 11 'ISapVContainer.Name (set)
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
 
                 Return "0" 'return a zero to indicate success
 
@@ -57,7 +57,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Type
 
             Case 13 'ISapVContainer.Type (set)
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
 
                 Return "0" 'return a zero to indicate success
 
@@ -65,7 +65,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).TypeAsNumber
 
             Case 15 'ISapVContainer.TypeAsNumber (set)
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
 
                 Return "0" 'return a zero to indicate success
 
@@ -75,7 +75,7 @@ Partial Module SapGuiSwitch
             Case 17 'ISapVContainer.ContainerType (set)
                 ' CBool accepts "True" or "False" and numeric text: "0" gives False and any other
                 ' number, such as "1", gives True.
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
 
                 Return "0" 'return a zero to indicate success
 
@@ -83,7 +83,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Id
 
             Case 19 'ISapVContainer.Id (set)
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
 
                 Return "0" 'return a zero to indicate success
 
@@ -94,7 +94,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Text
 
             Case 22 'ISapVContainer.Text (set)
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
 
                 Return "0" 'return a zero to indicate success
 
@@ -102,7 +102,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Width
 
             Case 24 'ISapVContainer.Width (set)
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
 
                 Return "0" 'return a zero to indicate success
 
@@ -110,7 +110,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Height
 
             Case 26 'ISapVContainer.Height (set)
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
 
                 Return "0" 'return a zero to indicate success
 
@@ -118,7 +118,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).ScreenLeft
 
             Case 28 'ISapVContainer.ScreenLeft (set)
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
 
                 Return "0" 'return a zero to indicate success
 
@@ -126,7 +126,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).ScreenTop
 
             Case 30 'ISapVContainer.ScreenTop (set)
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
 
                 Return "0" 'return a zero to indicate success
 
@@ -134,7 +134,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Tooltip
 
             Case 32 'ISapVContainer.Tooltip (set)
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
 
                 Return "0" 'return a zero to indicate success
 
@@ -142,7 +142,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Changeable
 
             Case 34 'ISapVContainer.Changeable (set)
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
 
                 Return "0" 'return a zero to indicate success
 
@@ -150,7 +150,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).Modified
 
             Case 36 'ISapVContainer.Modified (set)
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
 
                 Return "0" 'return a zero to indicate success
 
@@ -158,7 +158,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).IconName
 
             Case 38 'ISapVContainer.IconName (set)
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
 
                 Return "0" 'return a zero to indicate success
 
@@ -166,7 +166,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).AccTooltip
 
             Case 40 'ISapVContainer.AccTooltip (set)
-                GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                GetObject(inputValues(2)).AccTooltip = inputValues(3)
 
                 Return "0" 'return a zero to indicate success
 
@@ -177,7 +177,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).AccText
 
             Case 43 'ISapVContainer.AccText (set)
-                GetObject(inputValues(2)).AccText(inputValues(3))
+                GetObject(inputValues(2)).AccText = inputValues(3)
 
                 Return "0" 'return a zero to indicate success
 
@@ -185,7 +185,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).AccTextOnRequest
 
             Case 45 'ISapVContainer.AccTextOnRequest (set)
-                GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
 
                 Return "0" 'return a zero to indicate success
 

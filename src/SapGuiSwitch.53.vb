@@ -69,27 +69,27 @@ Partial Module SapGuiSwitch
             Case 19 ' Get Name As String
                 Return GetObject(inputValues(2)).Name
             Case 20 ' Set Name ( src As String )
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
             Case 21 ' Get Type As String
                 Return GetObject(inputValues(2)).Type
             Case 22 ' Set Type ( src As String )
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
             Case 23 ' Get TypeAsNumber As Integer
                 Return GetObject(inputValues(2)).TypeAsNumber
             Case 24 ' Set TypeAsNumber (src As Integer)
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
             Case 25 ' Get ContainerType As Boolean
                 Return GetObject(inputValues(2)).ContainerType
             Case 26 ' Set ContainerType(src As Boolean)
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
             Case 27 ' Get Id As String
                 Return GetObject(inputValues(2)).Id
             Case 28 ' Set Id (src As String)
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
             Case 29 ' Get Parent As ISapWindowTarget
                 Return PutObject(GetObject(inputValues(2)).Parent)
@@ -98,74 +98,74 @@ Partial Module SapGuiSwitch
             Case 31 ' Set Width (src As Long)
                 ' CInt throws OverflowException for values outside the Int32 range, for example
                 ' "3000000000", even though the comment gives Width as Long.
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
                 Return "0"
             Case 32 ' Get Height As Long
                 Return GetObject(inputValues(2)).Height
             Case 33 ' Set Height (src As Long)
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
                 Return "0"
             Case 34 ' Get ScreenLeft As Long
                 Return GetObject(inputValues(2)).ScreenLeft
             Case 35 ' Set ScreenLeft (src As Long)
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 Return "0"
             Case 36 ' Get ScreenTop As Long
                 Return GetObject(inputValues(2)).ScreenTop
             Case 37 ' Set ScreenTop (src As Long)
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 Return "0"
             Case 38 ' Get Tooltip As String
                 Return GetObject(inputValues(2)).Tooltip
             Case 39 ' Set Tooltip (src As String)
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
             Case 40 ' Get WorkingPaneWidth As Long
                 Return GetObject(inputValues(2)).WorkingPaneWidth
             Case 41 ' Set WorkingPaneWidth (src As Long)
-                GetObject(inputValues(2)).WorkingPaneWidth(CInt(inputValues(3)))
+                GetObject(inputValues(2)).WorkingPaneWidth = CInt(inputValues(3))
                 Return "0"
             Case 42 ' Get WorkingPaneHeight As Long
                 Return GetObject(inputValues(2)).WorkingPaneHeight
             Case 43 ' Set WorkingPaneHeight (src As Long)
-                GetObject(inputValues(2)).WorkingPaneHeight(CInt(inputValues(3)))
+                GetObject(inputValues(2)).WorkingPaneHeight = CInt(inputValues(3))
                 Return "0"
             Case 44 ' Get Text As String
                 Return GetObject(inputValues(2)).Text
             Case 45 ' Set Text (src As String)
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
             Case 46 ' Get Changeable As Boolean
                 Return GetObject(inputValues(2)).Changeable
             Case 47 ' Set Changeable (src As Boolean)
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
             Case 48 ' Get Modified As Boolean
                 Return GetObject(inputValues(2)).Modified
             Case 49 ' Set Modified(src As Boolean)
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
                 Return "0"
             Case 50 ' Get IconName As String
                 Return GetObject(inputValues(2)).IconName
             Case 51 ' Set IconName(src As String)
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
                 Return "0"
             Case 52 ' Get ElementVisualizationMode As Boolean
                 Return GetObject(inputValues(2)).ElementVisualizationMode
             Case 53 ' Set ElementVisualizationMode(src As Boolean)
-                GetObject(inputValues(2)).ElementVisualizationMode(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ElementVisualizationMode = CBool(inputValues(3))
                 Return "0"
             Case 54 ' Get Children As ISapCollection
                 Return PutObject(GetObject(inputValues(2)).Children)
             Case 55 ' Get Iconic As Boolean
                 Return GetObject(inputValues(2)).Iconic
             Case 56 ' Set Iconic (src As Boolean)
-                GetObject(inputValues(2)).Iconic(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Iconic = CBool(inputValues(3))
                 Return "0"
             Case 57 ' Get Handle As Integer
                 Return GetObject(inputValues(2)).Handle
             Case 58 ' Set Handle(src As Integer)
-                GetObject(inputValues(2)).Handle(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Handle = CInt(inputValues(3))
                 Return "0"
             Case 59 ' Get SystemFocus As ISapWindowTarget
                 Return PutObject(GetObject(inputValues(2)).SystemFocus)

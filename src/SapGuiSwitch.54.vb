@@ -65,7 +65,7 @@ Partial Module SapGuiSwitch
                 Return CStr(GetObject(inputValues(2)).Text)
 
             Case 14 ' property Text As String
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
 
             Case 15 ' readonly property Tooltip As String
                 Return CStr(GetObject(inputValues(2)).Tooltip)
@@ -107,22 +107,22 @@ Partial Module SapGuiSwitch
             ' and answers "0". Calling it without arguments (28) reads the selected node key back
             ' as text. Codes 29 and 30 do the same for TopNode.
             Case 27 ' sub SelectedNode (ByVal aNodeKey As String)
-                GetObject(inputValues(2)).SelectedNode(inputValues(3))
+                GetObject(inputValues(2)).SelectedNode = inputValues(3)
 
             Case 28 ' readonly property SelectedNode As String
                 Return CStr(GetObject(inputValues(2)).SelectedNode)
 
             Case 29 ' sub TopNode (ByVal aNodeKey As String)
-                GetObject(inputValues(2)).TopNode(inputValues(3))
+                GetObject(inputValues(2)).TopNode = inputValues(3)
 
             Case 30 ' readonly property TopNode As String
                 Return CStr(GetObject(inputValues(2)).TopNode)
 
             Case 31 ' property HierarchyHeaderWidth As Long
-                GetObject(inputValues(2)).HierarchyHeaderWidth(CType(inputValues(3), Integer))
+                GetObject(inputValues(2)).HierarchyHeaderWidth = CType(inputValues(3), Integer)
 
             Case 32 ' property ColumnOrder (ByVal ColumnOrderList As Variant)
-                GetObject(inputValues(2)).ColumnOrder(ValueOf(inputValues(3)))
+                GetObject(inputValues(2)).ColumnOrder = ValueOf(inputValues(3))
 
             Case 33 ' sub SelectItem (ByVal aColumnName As String, ByVal aNodeKey As String)
                 GetObject(inputValues(2)).SelectItem(inputValues(3), inputValues(4))

@@ -48,9 +48,9 @@ Partial Module SapGuiSwitch
             Case 13
                 returnString = GetObject(inputValues(2)).Text()
             Case 14
-                ' Here the argument is passed to Text, and nothing is returned, so the reply stays
+                ' Here the argument is assigned to Text, and nothing is returned, so the reply stays
                 ' "0".
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
             Case 15
                 returnString = GetObject(inputValues(2)).Tooltip()
             Case 16
@@ -58,9 +58,9 @@ Partial Module SapGuiSwitch
             Case 17
                 returnString = GetObject(inputValues(2)).FirstVisibleLine
             Case 18
-                ' Same member as case 17, but with an argument. Which of the two runs depends only
+                ' Same member as case 17, but written. Which of the two runs depends only
                 ' on the operation number.
-                GetObject(inputValues(2)).FirstVisibleLine(CInt(inputValues(3)))
+                GetObject(inputValues(2)).FirstVisibleLine = CInt(inputValues(3))
             Case 19
                 GetObject(inputValues(2)).SetSelectionIndexes(CInt(inputValues(3)), CInt(inputValues(4)))
             Case 20
@@ -133,7 +133,7 @@ Partial Module SapGuiSwitch
             Case 13
                 returnString = GetObject(inputValues(2)).Text()
             Case 14
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
             Case 15
                 returnString = GetObject(inputValues(2)).Tooltip()
             Case 16
@@ -141,17 +141,17 @@ Partial Module SapGuiSwitch
             Case 17
                 ' The argument passes through CInt, so it must be numeric text. Case 18 reads the
                 ' same member back.
-                GetObject(inputValues(2)).AnnotationEnabled(CInt(inputValues(3)))
+                GetObject(inputValues(2)).AnnotationEnabled = CInt(inputValues(3))
             Case 18
                 returnString = GetObject(inputValues(2)).AnnotationEnabled
             Case 19
-                GetObject(inputValues(2)).AnnotationMode(CInt(inputValues(3)))
+                GetObject(inputValues(2)).AnnotationMode = CInt(inputValues(3))
             Case 20
                 returnString = GetObject(inputValues(2)).AnnotationMode
             Case 21
                 returnString = GetObject(inputValues(2)).RedliningStream()
             Case 22
-                GetObject(inputValues(2)).RedliningStream(inputValues(3))
+                GetObject(inputValues(2)).RedliningStream = inputValues(3)
             Case 23
                 GetObject(inputValues(2)).annotationTextRequest(inputValues(3))
 
@@ -196,7 +196,7 @@ Partial Module SapGuiSwitch
             Case 13
                 returnString = GetObject(inputValues(2)).Text()
             Case 14
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
             Case 15
                 returnString = GetObject(inputValues(2)).Tooltip()
             Case 16

@@ -51,39 +51,39 @@ Partial Friend Module SapGuiSwitch
             ' A member is read by calling it with no argument. Where another case calls the same
             ' member with one argument, that case returns "0" rather than a value.
             Case 17 : Return CStr(SapGuiController.GetObject(inputValues(2)).Name())
-            Case 18 : SapGuiController.GetObject(inputValues(2)).Name(inputValues(3)) : Return "0"
+            Case 18 : SapGuiController.GetObject(inputValues(2)).Name = inputValues(3) : Return "0"
             Case 19 : Return CStr(SapGuiController.GetObject(inputValues(2)).Type())
-            Case 20 : SapGuiController.GetObject(inputValues(2)).Type(inputValues(3)) : Return "0"
+            Case 20 : SapGuiController.GetObject(inputValues(2)).Type = inputValues(3) : Return "0"
             Case 21 : Return CStr(SapGuiController.GetObject(inputValues(2)).TypeAsNumber())
-            Case 22 : SapGuiController.GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3))) : Return "0"
+            Case 22 : SapGuiController.GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3)) : Return "0"
             Case 23 : Return CStr(SapGuiController.GetObject(inputValues(2)).ContainerType())
             ' CBool accepts "True", "False" and numeric text, and any other text throws
             ' InvalidCastException.
-            Case 24 : SapGuiController.GetObject(inputValues(2)).ContainerType(CBool(inputValues(3))) : Return "0"
+            Case 24 : SapGuiController.GetObject(inputValues(2)).ContainerType = CBool(inputValues(3)) : Return "0"
             Case 25 : Return CStr(SapGuiController.GetObject(inputValues(2)).Id())
-            Case 26 : SapGuiController.GetObject(inputValues(2)).Id(inputValues(3)) : Return "0"
+            Case 26 : SapGuiController.GetObject(inputValues(2)).Id = inputValues(3) : Return "0"
             Case 27 : Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).Parent())
             Case 28 : Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).Children())
             Case 29 : Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).Connections())
             Case 30 : Return CStr(SapGuiController.GetObject(inputValues(2)).MajorVersion())
-            Case 31 : SapGuiController.GetObject(inputValues(2)).MajorVersion(CInt(inputValues(3))) : Return "0"
+            Case 31 : SapGuiController.GetObject(inputValues(2)).MajorVersion = CInt(inputValues(3)) : Return "0"
             Case 32 : Return CStr(SapGuiController.GetObject(inputValues(2)).MinorVersion())
-            Case 33 : SapGuiController.GetObject(inputValues(2)).MinorVersion(CInt(inputValues(3))) : Return "0"
+            Case 33 : SapGuiController.GetObject(inputValues(2)).MinorVersion = CInt(inputValues(3)) : Return "0"
             Case 34 : Return CStr(SapGuiController.GetObject(inputValues(2)).Patchlevel())
-            Case 35 : SapGuiController.GetObject(inputValues(2)).Patchlevel(CInt(inputValues(3))) : Return "0"
+            Case 35 : SapGuiController.GetObject(inputValues(2)).Patchlevel = CInt(inputValues(3)) : Return "0"
             Case 36 : Return CStr(SapGuiController.GetObject(inputValues(2)).Revision())
-            Case 37 : SapGuiController.GetObject(inputValues(2)).Revision(CInt(inputValues(3))) : Return "0"
+            Case 37 : SapGuiController.GetObject(inputValues(2)).Revision = CInt(inputValues(3)) : Return "0"
             Case 38 : Return CStr(SapGuiController.GetObject(inputValues(2)).NewVisualDesign())
-            Case 39 : SapGuiController.GetObject(inputValues(2)).NewVisualDesign(CBool(inputValues(3))) : Return "0"
+            Case 39 : SapGuiController.GetObject(inputValues(2)).NewVisualDesign = CBool(inputValues(3)) : Return "0"
             Case 40 : Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).Utils())
             Case 41 : Return CStr(SapGuiController.GetObject(inputValues(2)).HistoryEnabled())
-            Case 42 : SapGuiController.GetObject(inputValues(2)).HistoryEnabled(CBool(inputValues(3))) : Return "0"
+            Case 42 : SapGuiController.GetObject(inputValues(2)).HistoryEnabled = CBool(inputValues(3)) : Return "0"
             Case 43 : Return CStr(SapGuiController.GetObject(inputValues(2)).ConnectionErrorText())
-            Case 44 : SapGuiController.GetObject(inputValues(2)).ConnectionErrorText(inputValues(3)) : Return "0"
+            Case 44 : SapGuiController.GetObject(inputValues(2)).ConnectionErrorText = inputValues(3) : Return "0"
             Case 45 : Return CStr(SapGuiController.GetObject(inputValues(2)).AllowSystemMessages())
-            Case 46 : SapGuiController.GetObject(inputValues(2)).AllowSystemMessages(CBool(inputValues(3))) : Return "0"
+            Case 46 : SapGuiController.GetObject(inputValues(2)).AllowSystemMessages = CBool(inputValues(3)) : Return "0"
             Case 47 : Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).ActiveSession())
-            Case 48 : SapGuiController.GetObject(inputValues(2)).ActiveSession(SapGuiController.ValueOf(inputValues(3))) : Return "0"
+            Case 48 : SapGuiController.GetObject(inputValues(2)).ActiveSession = SapGuiController.ValueOf(inputValues(3)) : Return "0"
             ' An unknown member number returns "0", the same text a successful call without a
             ' result returns, so the caller cannot tell them apart.
             Case Else : Return "0"

@@ -67,7 +67,7 @@ Partial Module SapGuiSwitch
                 Return CStr(GetObject(inputValues(2)).Text)
 
             Case 14 'Text of control.
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 callIImageCtrlScripting = "0"
 
             Case 15 'Tooltip of control.
@@ -180,7 +180,7 @@ Partial Module SapGuiSwitch
                 Return CStr(GetObject(inputValues(2)).Text)
 
             Case 14 'Text of control.
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 callISapBarcCtrlScripting = "0"
 
             Case 15 'Tooltip of control.

@@ -40,7 +40,7 @@ Partial Module SapGuiSwitch
 
             '' Name=
             Case 6
-                GetObject(inputValues(2)).Name(inputValues(3))
+                GetObject(inputValues(2)).Name = inputValues(3)
                 Return "0"
 
             '' Type
@@ -49,7 +49,7 @@ Partial Module SapGuiSwitch
 
             '' Type=
             Case 8
-                GetObject(inputValues(2)).Type(inputValues(3))
+                GetObject(inputValues(2)).Type = inputValues(3)
                 Return "0"
 
             '' TypeAsNumber
@@ -58,7 +58,7 @@ Partial Module SapGuiSwitch
 
             '' TypeAsNumber=
             Case 10
-                GetObject(inputValues(2)).TypeAsNumber(CInt(inputValues(3)))
+                GetObject(inputValues(2)).TypeAsNumber = CInt(inputValues(3))
                 Return "0"
 
             '' ContainerType
@@ -67,7 +67,7 @@ Partial Module SapGuiSwitch
 
             '' ContainerType=
             Case 12
-                GetObject(inputValues(2)).ContainerType(CBool(inputValues(3)))
+                GetObject(inputValues(2)).ContainerType = CBool(inputValues(3))
                 Return "0"
 
             '' Id
@@ -76,7 +76,7 @@ Partial Module SapGuiSwitch
 
             '' Id=
             Case 14
-                GetObject(inputValues(2)).Id(inputValues(3))
+                GetObject(inputValues(2)).Id = inputValues(3)
                 Return "0"
 
             '' Parent
@@ -89,7 +89,7 @@ Partial Module SapGuiSwitch
 
             '' Text=
             Case 17
-                GetObject(inputValues(2)).Text(inputValues(3))
+                GetObject(inputValues(2)).Text = inputValues(3)
                 Return "0"
 
             '' Width
@@ -101,7 +101,7 @@ Partial Module SapGuiSwitch
             Case 19
                 ' CInt rounds fractional text to the nearest integer, so "12.5" gives 12 and
                 ' "13.5" gives 14.
-                GetObject(inputValues(2)).Width(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Width = CInt(inputValues(3))
                 Return "0"
 
             '' Height
@@ -110,7 +110,7 @@ Partial Module SapGuiSwitch
 
             '' Height=
             Case 21
-                GetObject(inputValues(2)).Height(CInt(inputValues(3)))
+                GetObject(inputValues(2)).Height = CInt(inputValues(3))
                 Return "0"
 
             '' ScreenLeft
@@ -119,7 +119,7 @@ Partial Module SapGuiSwitch
 
             '' ScreenLeft=
             Case 23
-                GetObject(inputValues(2)).ScreenLeft(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenLeft = CInt(inputValues(3))
                 Return "0"
 
             '' ScreenTop
@@ -128,7 +128,7 @@ Partial Module SapGuiSwitch
 
             '' ScreenTop=
             Case 25
-                GetObject(inputValues(2)).ScreenTop(CInt(inputValues(3)))
+                GetObject(inputValues(2)).ScreenTop = CInt(inputValues(3))
                 Return "0"
 
             '' Tooltip
@@ -137,7 +137,7 @@ Partial Module SapGuiSwitch
 
             '' Tooltip=
             Case 27
-                GetObject(inputValues(2)).Tooltip(inputValues(3))
+                GetObject(inputValues(2)).Tooltip = inputValues(3)
                 Return "0"
 
             '' Changeable
@@ -149,7 +149,7 @@ Partial Module SapGuiSwitch
             Case 29
                 ' CBool accepts "True", "False" or numeric text, where "0" is False and any other
                 ' number is True. Other text throws.
-                GetObject(inputValues(2)).Changeable(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Changeable = CBool(inputValues(3))
                 Return "0"
 
             '' Modified
@@ -158,7 +158,7 @@ Partial Module SapGuiSwitch
 
             '' Modified=
             Case 31
-                GetObject(inputValues(2)).Modified(CBool(inputValues(3)))
+                GetObject(inputValues(2)).Modified = CBool(inputValues(3))
                 Return "0"
 
             '' IconName
@@ -167,7 +167,7 @@ Partial Module SapGuiSwitch
 
             '' IconName=
             Case 33
-                GetObject(inputValues(2)).IconName(inputValues(3))
+                GetObject(inputValues(2)).IconName = inputValues(3)
                 Return "0"
 
             '' AccTooltip
@@ -176,7 +176,7 @@ Partial Module SapGuiSwitch
 
             '' AccTooltip=
             Case 35
-                GetObject(inputValues(2)).AccTooltip(inputValues(3))
+                GetObject(inputValues(2)).AccTooltip = inputValues(3)
                 Return "0"
 
             '' AccLabelCollection
@@ -189,7 +189,7 @@ Partial Module SapGuiSwitch
 
             '' AccText=
             Case 38
-                GetObject(inputValues(2)).AccText(inputValues(3))
+                GetObject(inputValues(2)).AccText = inputValues(3)
                 Return "0"
 
             '' AccTextOnRequest
@@ -198,7 +198,7 @@ Partial Module SapGuiSwitch
 
             '' AccTextOnRequest=
             Case 40
-                GetObject(inputValues(2)).AccTextOnRequest(inputValues(3))
+                GetObject(inputValues(2)).AccTextOnRequest = inputValues(3)
                 Return "0"
 
             '' ParentFrame
