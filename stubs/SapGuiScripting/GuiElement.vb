@@ -1,8 +1,9 @@
 ' Stand-in for the SAP GUI scripting engine, which can't be had here. It is not the engine: it
 ' has one generic element that answers every member the handlers call by late binding.
-' Navigation members give elements, made blank the first time an id or member names them; every
-' other member stores what it is called with and answers it back. Each element keeps the calls it
-' received, and writes each one as a line to standard error.
+' Navigation members give elements, made blank the first time an id or member names them; a
+' property set stores its value and a read answers it back, while other calls with arguments
+' change nothing. Each element keeps the calls and sets it received, and writes each one as a line
+' to standard error.
 
 Imports System.Runtime.InteropServices
 
@@ -37,7 +38,7 @@ Public Class GuiElement
     Private ReadOnly parts As New Dictionary(Of String, GuiElement)
     Private ReadOnly values As New Dictionary(Of String, Object)
 
-    ''' <summary>Each call received, as the member and its arguments, for tests to read.</summary>
+    ''' <summary>Each call received, as "Member(arguments)", and each set, as "Member = value".</summary>
     Public ReadOnly ReceivedCalls As New List(Of String)
 
     Public Sub New(ByVal parent As GuiElement, ByVal segment As String)
@@ -66,14 +67,18 @@ Public Class GuiElement
     End Function
 
     Public Overrides Function TrySetMember(ByVal binder As SetMemberBinder, ByVal value As Object) As Boolean
-        Answer(binder.Name, New Object() {value})
+        Record(binder.Name & " = " & Describe(value))
+        values(binder.Name) = value
         Return True
     End Function
 
+    Private Sub Record(ByVal received As String)
+        ReceivedCalls.Add(received)
+        Console.Error.WriteLine(path & " " & received)
+    End Sub
+
     Private Function Answer(ByVal member As String, ByVal args() As Object) As Object
-        Dim call_ As String = member & "(" & String.Join(", ", args.Select(AddressOf Describe)) & ")"
-        ReceivedCalls.Add(call_)
-        Console.Error.WriteLine(path & " " & call_)
+        Record(member & "(" & String.Join(", ", args.Select(AddressOf Describe)) & ")")
 
         Select Case member
             Case "FindById"
@@ -114,11 +119,8 @@ Public Class GuiElement
             If Not parts.ContainsKey(member) Then parts(member) = New GuiElement(Me, member)
             Return parts(member)
         End If
-        If args.Length = 0 Then
-            Dim value As Object = Nothing
-            Return If(values.TryGetValue(member, value), value, "")
-        End If
-        values(member) = If(args.Length = 1, args(0), String.Join(", ", args.Select(AddressOf Describe)))
+        Dim value As Object = Nothing
+        If args.Length = 0 AndAlso values.TryGetValue(member, value) Then Return value
         Return ""
     End Function
 

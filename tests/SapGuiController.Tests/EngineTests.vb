@@ -84,7 +84,15 @@ Public Class EngineTests
                 New Object() {GuiTagsEnum.I_SAP_OKCODE_FIELD_TARGET, "16", "17"},
                 New Object() {GuiTagsEnum.I_SAP_LABEL_TARGET, "16", "17"},
                 New Object() {GuiTagsEnum.I_SAP_BOX_TARGET, "16", "17"},
-                New Object() {GuiTagsEnum.I_SAP_TEXTEDIT_TARGET, "20", "21"}}
+                New Object() {GuiTagsEnum.I_SAP_TEXTEDIT_TARGET, "20", "21"},
+                New Object() {GuiTagsEnum.I_SAP_BUTTON_TARGET, "17", "18"},
+                New Object() {GuiTagsEnum.I_IMAGE_CTRL_SCRIPTING, "13", "14"},
+                New Object() {GuiTagsEnum.I_SAP_BARC_CTRL_SCRIPTING, "13", "14"},
+                New Object() {GuiTagsEnum.I_SAP_DOCUMENTCONTAINER_CONTROL_SCRIPTING, "13", "14"},
+                New Object() {GuiTagsEnum.I_SAP_GRADP_CTRL_SCRIPTING, "13", "14"},
+                New Object() {GuiTagsEnum.I_SAP_GRIDVIEW_TARGET, "61", "62"},
+                New Object() {GuiTagsEnum.I_SAP_SHELL, "25", "26"},
+                New Object() {GuiTagsEnum.I_TABLETREE_CONTROL_SCRIPTING, "13", "14"}}
             Dim ref As String = Run(GuiTagsEnum.I_SAP_SESSION_TARGET, "2", ses, "wnd[0]/usr/fld" & CStr(field(0)))
             Assert.Equal("0", Run(field(0), field(2), ref, "text of " & CStr(field(0))))
             Assert.Equal("text of " & CStr(field(0)), Run(field(0), field(1), ref))
@@ -151,7 +159,7 @@ Public Class EngineTests
         Assert.Equal("0", Run(GuiTagsEnum.I_SAP_TREE_TARGET, "69", tree, "          9"))
         Assert.Equal("          9", Run(GuiTagsEnum.I_SAP_TREE_TARGET, "68", tree))
         Assert.Equal("0", Run(GuiTagsEnum.I_TABLETREE_CONTROL_SCRIPTING, "34", tree, "          8"))
-        Assert.Equal({"SelectNode(          7)", "SelectedNode(          9)", "SelectedNode()", "SelectNode(          8)"}, Calls(tree))
+        Assert.Equal({"SelectNode(          7)", "SelectedNode =           9", "SelectedNode()", "SelectNode(          8)"}, Calls(tree))
         Dim toolbar As String = find("toolbar")
         Assert.Equal("0", Run(GuiTagsEnum.I_SAP_TOOLBAR_CTRL_SCRIPTING, "17", toolbar, "&MB_FILTER"))
         Assert.Equal("0", Run(GuiTagsEnum.I_SAP_TOOLBARCONTROL_TARGET, "1", toolbar, "&REFRESH"))
