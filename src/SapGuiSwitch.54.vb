@@ -205,7 +205,7 @@ Partial Module SapGuiSwitch
                 Return GetObject(inputValues(2)).GetItemType(inputValues(3), inputValues(4))
 
             Case 58 ' function GetColumnNames (ByVal aNodeKey As String) As Variant
-                Return PutObject(GetObject(inputValues(2)).GetColumnNames())
+                Return PutObject(GetObject(inputValues(2)).GetColumnNames(inputValues(3)))
 
             Case 59 ' function GetCheckBoxState (ByVal aNodeKey As String, ByVal aColunmName As String) As String
                 Return GetObject(inputValues(2)).GetCheckBoxState(inputValues(3), inputValues(4))
