@@ -390,7 +390,7 @@ Module SapGuiController
     '   The rule is the server will send the zero byte to delimit the end of string
     '
     Private Function ReadSocket(ByVal sock As Socket) As String
-        Dim acum As String = ""
+        Dim acum As New IO.MemoryStream()
         ' A VB upper bound of 1024 gives a 1025-byte buffer.
         Dim bytes As [Byte]() = New [Byte](1024) {}
 
@@ -398,11 +398,13 @@ Module SapGuiController
             Dim readed As Integer = sock.Receive(bytes, bytes.Length, 0)
             While readed > 0
                 ' A message ends only when a zero byte is the last byte of a received chunk,
-                ' and that zero is left out of the text.
+                ' and that zero is left out of the text. The bytes are decoded together, so a
+                ' character split across two chunks stays whole.
                 If bytes(readed - 1) = 0 Then
-                    Return acum + Encoding.UTF8.GetString(bytes, 0, readed - 1)
+                    acum.Write(bytes, 0, readed - 1)
+                    Return Encoding.UTF8.GetString(acum.ToArray())
                 End If
-                acum = acum + Encoding.UTF8.GetString(bytes, 0, readed)
+                acum.Write(bytes, 0, readed)
                 readed = sock.Receive(bytes, bytes.Length, 0)
             End While
         Catch ex As Exception
