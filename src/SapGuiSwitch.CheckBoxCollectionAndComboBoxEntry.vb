@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports System.Security.AccessControl
-
 Partial Module SapGuiSwitch
 
 	''' <summary>

@@ -1,5 +1,3 @@
-Imports odbc = System.Data.Odbc
-
 Partial Module SapGuiSwitch
 
     ''' <summary>

@@ -1,8 +1,3 @@
-Imports System
-Imports System.Reflection
-Imports System.Runtime.InteropServices.Marshal
-
-
 Partial Friend Module SapGuiSwitch
     ''' <summary>
     ''' The id is parsed, so malformed input throws, but every valid number returns "0".

@@ -1,10 +1,3 @@
-Imports System.Data.Odbc
-Imports Microsoft.Win32
-
-Imports SapGuiController.SapGuiSwitch
-Imports SapGuiController.SapGuiSwitchBC
-Imports SapGuiController.SapGuiSwitchSE
-
 Partial Module SapGuiSwitch
 
 

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Partial Module SapGuiSwitch
 
     ''' <summary>
