@@ -157,9 +157,7 @@ Module SapGuiController
 
         ' Text that CInt cannot convert is returned unchanged as a String.
         Try
-            Dim int As Integer = CInt(str)
-            ValueOf = int
-            Exit Function
+            Return CInt(str)
         Catch ex As Exception
         End Try
 
@@ -215,16 +213,16 @@ Module SapGuiController
                     Return "stop"
                'here modifications start
                 Case 10 'hide sap window
-                    Dim int As Long
+                    Dim hWnd As Long
                     ' If the reference is unknown, GetObject gives Nothing and this late-bound
                     ' call throws; the outer Catch turns that into an "EXCEPTION" reply.
-                    int = GetObject(inputValues(2)).ActiveWindow.Handle
-                    ShowWindow(int, SW_HIDE)
+                    hWnd = GetObject(inputValues(2)).ActiveWindow.Handle
+                    ShowWindow(hWnd, SW_HIDE)
                     Return "0"
                 Case 11 'show sap window
-                    Dim int As Long
-                    int = GetObject(inputValues(2)).ActiveWindow.Handle
-                    ShowWindow(int, SW_SHOWNORMAL)
+                    Dim hWnd As Long
+                    hWnd = GetObject(inputValues(2)).ActiveWindow.Handle
+                    ShowWindow(hWnd, SW_SHOWNORMAL)
                     Return "0"
                 Case 12 'sap window to top
                     Dim hWnd As Long
@@ -237,14 +235,14 @@ Module SapGuiController
                 Case 20 'configure GUI
                     ' A missing or non-numeric fourth element becomes 0 instead of failing the
                     ' call.
-                    Dim tmpInt As Integer = 0
+                    Dim visualDesignSignature As Integer = 0
                     Try
-                        tmpInt = CInt(inputValues(3))
+                        visualDesignSignature = CInt(inputValues(3))
                     Catch ex As Exception
-                        tmpInt = 0
+                        visualDesignSignature = 0
                     End Try
                     ' This command always writes "On", with the theme taken from element 2.
-                    SetupNewVisualDesign("On", inputValues(2), tmpInt)
+                    SetupNewVisualDesign("On", inputValues(2), visualDesignSignature)
 
                     Return "0"
             End Select
