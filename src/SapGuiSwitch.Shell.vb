@@ -9,7 +9,6 @@ Partial Module SapGuiSwitch
 
         ' Every member call below is late-bound on the Object returned by GetObject, so a member
         ' the element lacks fails only at run time, not at compile time.
-        Dim id As Object
 
         ' CInt rounds halves to even and throws on non-numeric text, so "2.5" selects command 2,
         ' "3.5" selects command 4, and "abc" throws before any element is looked up.
@@ -25,30 +24,24 @@ Partial Module SapGuiSwitch
             Case 2 ' FindById(Id, [Type])  
                 ' The type argument passes through ValueOf here, whereas FindByName gets the raw
                 ' string and FindByNameEx gets CInt of it.
-                id = SapGuiController.GetObject(inputValues(2)).FindById(inputValues(3), SapGuiController.ValueOf(inputValues(4)))
                 ' PutObject stores the result object, and only the string it returns goes back to
                 ' the caller.
-                Return SapGuiController.PutObject(id)
+                Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).FindById(inputValues(3), SapGuiController.ValueOf(inputValues(4))))
 
             Case 3 ' FindById(Id)  
-                id = SapGuiController.GetObject(inputValues(2)).FindById(inputValues(3))
-                Return SapGuiController.PutObject(id)
+                Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).FindById(inputValues(3)))
 
             Case 4 ' FindByName(Name, Type)  
-                id = SapGuiController.GetObject(inputValues(2)).FindByName(inputValues(3), inputValues(4))
-                Return SapGuiController.PutObject(id)
+                Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).FindByName(inputValues(3), inputValues(4)))
 
             Case 5 ' FindByNameEx(Name, Type)  
-                id = SapGuiController.GetObject(inputValues(2)).FindByNameEx(inputValues(3), CInt(inputValues(4)))
-                Return SapGuiController.PutObject(id)
+                Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).FindByNameEx(inputValues(3), CInt(inputValues(4))))
 
             Case 6 ' FindAllByName(Name, Type)  
-                id = SapGuiController.GetObject(inputValues(2)).FindAllByName(inputValues(3), inputValues(4))
-                Return SapGuiController.PutObject(id)
+                Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).FindAllByName(inputValues(3), inputValues(4)))
 
             Case 7 ' FindAllByNameEx(Name, Type)  
-                id = SapGuiController.GetObject(inputValues(2)).FindAllByNameEx(inputValues(3), CInt(inputValues(4)))
-                Return SapGuiController.PutObject(id)
+                Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).FindAllByNameEx(inputValues(3), CInt(inputValues(4))))
 
             Case 8 ' SelectContextMenuItem(ItemName)  
                 SapGuiController.GetObject(inputValues(2)).SelectContextMenuItem(inputValues(3))
@@ -71,8 +64,7 @@ Partial Module SapGuiSwitch
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Visualize(CBool(inputValues(3))))
 
             Case 13 ' DumpState(Discard)  
-                id = SapGuiController.GetObject(inputValues(2)).DumpState(inputValues(3))
-                Return SapGuiController.PutObject(id)
+                Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).DumpState(inputValues(3)))
 
             Case 14 ' [get]Name  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Name)
@@ -110,8 +102,7 @@ Partial Module SapGuiSwitch
                 Return "0"
 
             Case 24 ' [get]Parent  
-                id = SapGuiController.GetObject(inputValues(2)).Parent
-                Return SapGuiController.PutObject(id)
+                Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).Parent)
 
             Case 25 ' [get]Text  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Text)
@@ -186,8 +177,7 @@ Partial Module SapGuiSwitch
                 Return "0"
 
             Case 45 ' [get]AccLabelCollection  
-                id = SapGuiController.GetObject(inputValues(2)).AccLabelCollection
-                Return SapGuiController.PutObject(id)
+                Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).AccLabelCollection)
 
             Case 46 ' [get]AccText  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).AccText)
@@ -204,12 +194,10 @@ Partial Module SapGuiSwitch
                 Return "0"
 
             Case 50 ' [get]ParentFrame  
-                id = SapGuiController.GetObject(inputValues(2)).ParentFrame
-                Return SapGuiController.PutObject(id)
+                Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).ParentFrame)
 
             Case 51 ' [get]Children  
-                id = SapGuiController.GetObject(inputValues(2)).Children
-                Return SapGuiController.PutObject(id)
+                Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).Children)
 
             Case 52 ' [get]SubType  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).SubType)
@@ -219,8 +207,7 @@ Partial Module SapGuiSwitch
                 Return "0"
 
             Case 54 ' [get]CurrentContextMenu  
-                id = SapGuiController.GetObject(inputValues(2)).CurrentContextMenu
-                Return SapGuiController.PutObject(id)
+                Return SapGuiController.PutObject(SapGuiController.GetObject(inputValues(2)).CurrentContextMenu)
 
             Case 55 ' [get]Handle  
                 Return CStr(SapGuiController.GetObject(inputValues(2)).Handle)

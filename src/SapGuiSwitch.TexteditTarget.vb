@@ -20,10 +20,8 @@ Partial Friend Module SapGuiSwitch
                 Return "0"
 
             Case 2 'SetUnprotectedTextPart 
-                Dim result As String
                 ' The control's string is returned as is, while action commands return "0".
-                result = GetObject(inputValues(2)).SetUnprotectedTextPart(CType(inputValues(3), Int32), inputValues(4))
-                Return result
+                Return GetObject(inputValues(2)).SetUnprotectedTextPart(CType(inputValues(3), Int32), inputValues(4))
 
             Case 3 'DoubleClick 
                 GetObject(inputValues(2)).DoubleClick()
@@ -68,10 +66,7 @@ Partial Friend Module SapGuiSwitch
                 Return "0"
 
             Case 11 'GetUnprotectedTextPart 
-                Dim result As String
-                result = GetObject(inputValues(2)).GetUnprotectedTextPart(CType(inputValues(3), Int32))
-
-                Return result
+                Return GetObject(inputValues(2)).GetUnprotectedTextPart(CType(inputValues(3), Int32))
 
             Case 12 'Name_get 
                 Return CStr(GetObject(inputValues(2)).Name)
